@@ -1,0 +1,61 @@
+Partial Class FrmNote
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuUnderline As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStrikeout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuIncreaseSize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDecreaseSize As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pBottom As System.Windows.Forms.Panel
+    Friend WithEvents cbSize As System.Windows.Forms.ComboBox
+    Friend WithEvents cbFont As System.Windows.Forms.ComboBox
+    Friend WithEvents mnuShowEditPanel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRedo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUndo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents bColour As System.Windows.Forms.Button
+    Friend WithEvents mnuAddToRememberList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAlignRight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAlignCenter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAlignLeft As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+    Friend WithEvents mnuEditTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTransparency As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT20 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT30 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT40 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT50 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT60 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT70 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT80 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT90 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuT100 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHide As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUppercase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLowercase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTitleCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuToggleCase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProperties As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFindReplace As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCustom As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPicture As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbBold As System.Windows.Forms.CheckBox
+    Friend WithEvents cbItalic As System.Windows.Forms.CheckBox
+    Friend WithEvents cbUnderline As System.Windows.Forms.CheckBox
+    Friend WithEvents mnuNewSub As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveAsCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashYellow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashRed As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashBlue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashGreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashGrey As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFlashPurple As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEnableFlashing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmrFlashing As System.Windows.Forms.Timer
+    Friend WithEvents mnuDeleteNote As System.Windows.Forms.ToolStripMenuItem
+
+    Friend WithEvents mnuFlashingScheme As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuColourScheme As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuShowTime As System.Windows.Forms.ToolStripMenuItem
+End Class

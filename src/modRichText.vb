@@ -1,0 +1,130 @@
+Option Compare Text
+
+Module modRichText
+
+    ''' <summary>
+    ''' Works one character at a time so each character keeps its own font family, size and other
+    ''' styles. A selection with mixed fonts has no single SelectionFont to build from. With value
+    ''' False only _style is removed. The original selection is restored at the end. An empty
+    ''' selection changes nothing.
+    ''' </summary>
+    Private Sub SelStyle(ByVal RTBName As RichTextBox, ByVal _style As FontStyle, ByVal value As Boolean)     'Enter a RichTextBox name, Fontstyle - Ex: FontStyle.Bold, Boolean True (ON) or False (OFF)
+        Dim intStart As Integer    'Whole Start position for Loop
+        Dim intLenght As Integer       'Whole Lenght for Loop
+        Dim Work As Integer         'Word Lenght for Loop
+        Dim fs As FontStyle        ' current
+
+        intStart = RTBName.SelectionStart                       'Long Selection Start
+        intLenght = RTBName.SelectionLength                     'Long Selection Length
+
+        For Work = 0 To intLenght - 1                           ' for selection 
+            RTBName.Select(intStart + Work, 1)                  'RichTextBox1 will start to work in selection length of 1 and at start from intStart+work position .
+            ' Example: on a bold italic character, turning Underline on gives Underline Or Italic
+            ' Or Bold. Turning Bold off gives Italic only.
+            If value Then fs = _style Else fs = FontStyle.Regular   'if boolean value is false then remove any style
+            If RTBName.SelectionFont.Italic = True And Not FontStyle.Italic = _style Then fs = fs Or FontStyle.Italic 'Keep italic if selection font is italic already and _style is not italic
+            If RTBName.SelectionFont.Strikeout = True And Not FontStyle.Strikeout = _style Then fs = fs Or FontStyle.Strikeout 'Keep Strikeout if selection font is Strikeout already and _style is not Strikeout
+            If RTBName.SelectionFont.Bold = True And Not FontStyle.Bold = _style Then fs = fs Or FontStyle.Bold 'Keep Bold if selection font is bold already and _style is not bold
+            If RTBName.SelectionFont.Underline = True And Not FontStyle.Underline = _style Then fs = fs Or FontStyle.Underline ' Keep Underline if selection font is underline already and _style is not underline
+
+            RTBName.SelectionFont = New Font(RTBName.SelectionFont.FontFamily, RTBName.SelectionFont.Size, fs) ' set the new font style for this character
+
+        Next
+        ' Restores the user's selection, which the loop replaced with one-character selections.
+        RTBName.Select(intStart, intLenght) 'after reset for RichTextBox1 selection. Start selection to selection length
+
+    End Sub
+
+    'You may add any choice from font style as your need.
+    Public Property SelFont(ByVal RTBName As RichTextBox) As String
+        Get
+            ' The getters and the whole-selection setters expect one font across the selection.
+            ' SelectionFont is Nothing when the selection spans several fonts.
+            Return RTBName.SelectionFont.Name 'Font name is insensitive to case, so this can be checked!
+        End Get
+        Set(ByVal strFont As String)
+            ' Applies to the whole selection at once, using the size and style of the current
+            ' SelectionFont.
+            RTBName.SelectionFont = New Font(strFont, RTBName.SelectionFont.Size, RTBName.SelectionFont.Style)
+        End Set
+    End Property
+    Public Property SelSize(ByVal RTBName As RichTextBox) As Integer
+        Get
+            ' SelectionFont.Size is a Single, so it is rounded to a whole number here. Example:
+            ' 10.5 becomes 10.
+            Return RTBName.SelectionFont.Size
+        End Get
+        Set(ByVal intSize As Integer)
+            RTBName.SelectionFont = New Font(RTBName.SelectionFont.FontFamily, intSize, RTBName.SelectionFont.Style)
+        End Set
+    End Property
+
+    Public Property SelBold(ByVal RTBName As RichTextBox) As Boolean
+        Get
+            Return RTBName.SelectionFont.Bold
+        End Get
+        Set(ByVal value As Boolean)
+            SelStyle(RTBName, FontStyle.Bold, value)
+        End Set
+    End Property
+
+    Public Property SelUnderline(ByVal RTBName As RichTextBox) As Boolean
+        Get
+            Return RTBName.SelectionFont.Underline
+        End Get
+        Set(ByVal value As Boolean)
+            SelStyle(RTBName, FontStyle.Underline, value)
+        End Set
+    End Property
+
+
+    Public Property SelStrikeout(ByVal RTBName As RichTextBox) As Boolean
+        Get
+            Return RTBName.SelectionFont.Strikeout
+        End Get
+        Set(ByVal value As Boolean)
+            SelStyle(RTBName, FontStyle.Strikeout, value)
+        End Set
+    End Property
+
+    Public Property SelItalic(ByVal RTBName As RichTextBox) As Boolean
+        Get
+            Return RTBName.SelectionFont.Italic
+        End Get
+        Set(ByVal value As Boolean)
+            SelStyle(RTBName, FontStyle.Italic, value)
+        End Set
+    End Property
+
+    'Optional: Boolean for check if selection no style
+    Public Property SelRegular(ByVal RTBName As RichTextBox) As Boolean
+        Get     'Short info. A = Textbox1.SelectionRegular ' this return true if selAtext no style (Regular) or or false if any of the style is on.
+            ' True only when none of bold, italic, underline or strikeout is set.
+            If RTBName.SelectionFont.Bold = True Or RTBName.SelectionFont.Italic = True Or RTBName.SelectionFont.Underline = True Or RTBName.SelectionFont.Strikeout = True Then
+                Return False
+            Else
+                Return True     'Return True if Selection is no-style else False
+            End If
+        End Get
+        Set(ByVal value As Boolean)
+            ' Also goes character by character, so each character keeps its own family and size
+            ' while losing all styles.
+            Dim intStart As Integer
+            Dim intLenght As Integer
+            Dim Work As Integer
+            'EX: TextBox1.SelectionRegular = False 'This will remove all style from selected Text and means TextBox1.Selection.Font = New Font(TextBox1.SelectionFont.FontFamily, TextBox1.SelectionFont.Size, FontStyle.Regular)
+
+            intStart = RTBName.SelectionStart 'Move selection start to variable.
+            intLenght = RTBName.SelectionLength 'Move selection Length to variable'
+
+            For Work = 0 To intLenght - 1 '
+                'Work = begin from 0 to lenght of selected text minus 1
+                RTBName.Select(intStart + Work, 1)
+                RTBName.SelectionFont = New Font(RTBName.SelectionFont.FontFamily, RTBName.SelectionFont.Size, FontStyle.Regular) ' set Regular - no style for this character.
+
+            Next
+
+            RTBName.Select(intStart, intLenght) 'after reset for RichTextBox1 selection. Start selection to selection length
+        End Set
+    End Property
+End Module
