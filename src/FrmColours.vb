@@ -40,7 +40,10 @@ Public Class FrmColours
         End With
     End Sub
 
-    Private Sub bSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSave.Click
+    ''' <summary>
+    ''' Overridable so FrmFlashColours can store the pair as the flash colours instead.
+    ''' </summary>
+    Protected Overridable Sub bSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSave.Click
         Call Me.oWindow.wndSelectStyle(Me.oWindow.mnuCustom)
         Call Me.oWindow.wndSetStyle(Me.picTitleColour.BackColor, Me.picBodyColour.BackColor)
         Me.oWindow.oTitleColour = Me.picTitleColour.BackColor

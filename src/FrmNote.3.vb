@@ -597,7 +597,7 @@ Partial Public Class FrmNote
 
     ' Style colours
     Private Sub mnuCustom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCustom.Click
-        Dim wndFrmCustom As New FrmStyleColours
+        Dim wndFrmCustom As New FrmColours
 
         wndFrmCustom.ShowWindow(Me)
         wndFrmCustom.ShowDialog()

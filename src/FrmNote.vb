@@ -41,8 +41,8 @@ Partial Public Class FrmNote
     Private bHasChanged As Boolean = False
     Private strTitle As String = "" ' the title of this note
 
-    Private strHours As String
-    Private strMinutes As String
+    Public strHours As String
+    Public strMinutes As String
     Private bIsMoving As Boolean = False
     Private bSizing As Boolean = False
 #End Region
@@ -59,6 +59,18 @@ Partial Public Class FrmNote
     End Sub
 
 #Region "Windows Sub/Funcs"
+    Private intX As Integer
+    Private intY As Integer
+    Private intOldHeight As Integer
+    Private intPrint As Integer
+    Private strNewID As String = ""
+    Private strOldID As String = ""
+    Private strOpenedFilename As String = ""
+    Public oTitleColour As System.Drawing.Color
+    Public oCenterColour As System.Drawing.Color
+    Public oFlashTitleColour As System.Drawing.Color
+    Public oFlashCenterColour As System.Drawing.Color
+
     ''' <summary>
     ''' Loads a rich-text note and, if a settings file exists beside it, restores the window state
     ''' from that file. Keys there are grouped as Section/Name, for example Style/Yellow.
@@ -297,6 +309,238 @@ Partial Public Class FrmNote
 
         bAllowChanging = True
 
+    End Sub
+
+    ''' <summary>
+    ''' Marks the note changed, unless a load is in progress.
+    ''' </summary>
+    Public Sub wndDocumentChanged()
+        If bAllowChanging = True Then bHasChanged = True
+    End Sub
+
+    ''' <summary>
+    ''' Checks mnuItem alone in the colour scheme menu.
+    ''' </summary>
+    Public Sub wndSelectStyle(ByVal mnuItem As ToolStripMenuItem)
+        For Each mnuStyle As ToolStripMenuItem In New ToolStripMenuItem() {mnuYellow, mnuRed, mnuBlue, mnuGreen, mnuGrey, mnuPurple, mnuCustom}
+            mnuStyle.Checked = (mnuStyle Is mnuItem)
+        Next
+        wndDocumentChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Checks mnuItem alone in the flashing scheme menu.
+    ''' </summary>
+    Public Sub wndSelectFlashing(ByVal mnuItem As ToolStripMenuItem)
+        For Each mnuFlash As ToolStripMenuItem In New ToolStripMenuItem() {mnuFlashYellow, mnuFlashRed, mnuFlashBlue, mnuFlashGreen, mnuFlashGrey, mnuFlashPurple, mnuFlashCustom}
+            mnuFlash.Checked = (mnuFlash Is mnuItem)
+        Next
+        wndDocumentChanged()
+    End Sub
+
+    Private Sub wndSetTransparency(ByVal mnuItem As ToolStripMenuItem, ByVal intPercent As Integer)
+        For Each mnuTransparent As ToolStripMenuItem In New ToolStripMenuItem() {mnuT10, mnuT20, mnuT30, mnuT40, mnuT50, mnuT60, mnuT70, mnuT80, mnuT90, mnuT100}
+            mnuTransparent.Checked = (mnuTransparent Is mnuItem)
+        Next
+        Me.Opacity = intPercent / 100
+        wndDocumentChanged()
+    End Sub
+
+    ''' <summary>
+    ''' Paints the title bar and the body. Flashing passes its own pair, so oTitleColour and
+    ''' oCenterColour are left alone here.
+    ''' </summary>
+    Public Sub wndSetStyle(ByVal oTitle As System.Drawing.Color, ByVal oBody As System.Drawing.Color)
+        Me.pTitle.BackColor = oTitle
+        Me.pCentre.BackColor = oBody
+        Me.rtxtText.BackColor = oBody
+    End Sub
+
+    ''' <summary>
+    ''' Brings the rest of the note, and the colours flashing returns to, in line with the custom
+    ''' colours put on pTitle and pCentre.
+    ''' </summary>
+    Private Sub wndSortWindowColours()
+        Me.oTitleColour = Me.pTitle.BackColor
+        Me.oCenterColour = Me.pCentre.BackColor
+        wndSetStyle(Me.oTitleColour, Me.oCenterColour)
+    End Sub
+
+    ''' <summary>
+    ''' The title and its buttons, and the edit panel when shown, always fit. None while shaded.
+    ''' </summary>
+    Private Sub wndSetupMinSize()
+        Dim oSize As New Size
+
+        If bWinshade = True Then Exit Sub
+
+        oSize.Width = lblTitle.Left + 64 + picLock.Width + picMinimize.Width + picClose.Width + 16
+        oSize.Height = pTitle.Height + picSize.Height + 8
+        If pBottom.Visible = True Then oSize.Height += pBottom.Height
+        Me.MinimumSize = oSize
+    End Sub
+
+    Private Sub wndRemoveMinSize()
+        Me.MinimumSize = New Size(0, 0)
+    End Sub
+
+    ''' <summary>
+    ''' The note's settings file sits beside the document: "note.sdoc" keeps "note.sdoc.ini".
+    ''' </summary>
+    Private Function wndSettingsPath(ByVal strFilename As String) As String
+        Return strFilename & ".ini"
+    End Function
+
+    ''' <summary>
+    ''' Saves the text and the settings file read back by wndOpenDocument. Save As (bSave False)
+    ''' makes the new file the note's own; a copy (bCopy True) leaves the note on its file and
+    ''' still changed.
+    ''' </summary>
+    Private Sub wndSaveDocument(ByVal strFilename As String, ByVal bSave As Boolean, ByVal bCopy As Boolean)
+        Dim strINIPath As String = wndSettingsPath(strFilename)
+        Dim strNewID As String
+
+        Me.rtxtText.SaveFile(strFilename, oOpenType)
+
+        INI_SaveSetting(strINIPath, "Main", "Title", strTitle)
+
+        ' A shaded note keeps the height it will unroll to.
+        INI_SaveSetting(strINIPath, "Position", "Top", CStr(Me.Top))
+        INI_SaveSetting(strINIPath, "Position", "Left", CStr(Me.Left))
+        INI_SaveSetting(strINIPath, "Position", "Height", CStr(If(bWinshade, intOldHeight, Me.Height)))
+        INI_SaveSetting(strINIPath, "Position", "Width", CStr(Me.Width))
+
+        INI_SaveSetting(strINIPath, "Style", "Yellow", If(mnuYellow.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Red", If(mnuRed.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Blue", If(mnuBlue.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Green", If(mnuGreen.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Grey", If(mnuGrey.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Purple", If(mnuPurple.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Style", "Custom", If(mnuCustom.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Colours", "TitleColour", CStr(Me.oTitleColour.ToArgb))
+        INI_SaveSetting(strINIPath, "Colours", "BodyColour", CStr(Me.oCenterColour.ToArgb))
+
+        INI_SaveSetting(strINIPath, "Flash", "Yellow", If(mnuFlashYellow.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Red", If(mnuFlashRed.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Blue", If(mnuFlashBlue.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Green", If(mnuFlashGreen.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Grey", If(mnuFlashGrey.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Purple", If(mnuFlashPurple.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Custom", If(mnuFlashCustom.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Flash", "Enabled", If(mnuEnableFlashing.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "FlashColours", "TitleColour", CStr(Me.oFlashTitleColour.ToArgb))
+        INI_SaveSetting(strINIPath, "FlashColours", "BodyColour", CStr(Me.oFlashCenterColour.ToArgb))
+
+        INI_SaveSetting(strINIPath, "ShowTime", "Hours", Me.strHours & "")
+        INI_SaveSetting(strINIPath, "ShowTime", "Minutes", Me.strMinutes & "")
+        INI_SaveSetting(strINIPath, "ShowTime", "EnableFlashing", If(Me.bEnableFlashing, "1", "0"))
+        INI_SaveSetting(strINIPath, "ShowTime", "Enabled", If(mnuEnableShowTime.Checked, "1", "0"))
+
+        INI_SaveSetting(strINIPath, "Transparency", "10%", If(mnuT10.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "20%", If(mnuT20.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "30%", If(mnuT30.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "40%", If(mnuT40.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "50%", If(mnuT50.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "60%", If(mnuT60.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "70%", If(mnuT70.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "80%", If(mnuT80.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "90%", If(mnuT90.Checked, "1", "0"))
+        INI_SaveSetting(strINIPath, "Transparency", "100%", If(mnuT100.Checked, "1", "0"))
+
+        If bCopy = True Then Exit Sub
+
+        If bSave = False Then
+            ' The new file becomes the note's own, as when it is opened.
+            strOpenedFilename = strFilename
+            strNewID = File_ShortPath(strFilename)
+            wndUpdateList(Me.strNewID, strNewID)
+            Me.strNewID = strNewID
+            RecentFilenames_Save(strFilename)
+            If strTitle = "" Then
+                Me.lblTitle.Text = "Note - [" & strNewID & "]"
+                Me.Text = Me.lblTitle.Text
+            End If
+        End If
+
+        bHasChanged = False
+
+        If CBool(INI_GetSetting(strINI_Location, "Notes", "ClearUndoRedoStack", "0")) = True Then Me.rtxtText.ClearUndo()
+    End Sub
+
+    ''' <summary>
+    ''' Renames this note's row in the main list.
+    ''' </summary>
+    Private Sub wndUpdateList(ByVal strOldID As String, ByVal strNewID As String)
+        For Each lvItem As ListViewItem In wndMain.lstvNotes.Items
+            If lvItem.Text = strOldID Then
+                lvItem.Text = strNewID
+                Exit For
+            End If
+        Next
+    End Sub
+
+    Private Sub wndRemoveFromList(ByVal strID As String)
+        For Each lvItem As ListViewItem In wndMain.lstvNotes.Items
+            If lvItem.Text = strID Then
+                lvItem.Remove()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Shows the note and marks its row "Shown"; mnuHide_Click is the opposite.
+    ''' </summary>
+    Private Sub wndShowWindow()
+        For Each lvItem As ListViewItem In wndMain.lstvNotes.Items
+            If lvItem.Text = strNewID Then lvItem.SubItems(1).Text = "Shown"
+        Next
+        Me.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Keeps the edit panel and the format menu in step with the selection. The font and size
+    ''' boxes are left alone while the user is in them.
+    ''' </summary>
+    Private Sub wndUpdate()
+        ' A selection over several fonts has no single font to show.
+        If Me.rtxtText.SelectionFont Is Nothing Then Exit Sub
+
+        cbBold.Checked = SelBold(rtxtText)
+        cbItalic.Checked = SelItalic(rtxtText)
+        cbUnderline.Checked = SelUnderline(rtxtText)
+        mnuBold.Checked = cbBold.Checked
+        mnuItalic.Checked = cbItalic.Checked
+        mnuUnderline.Checked = cbUnderline.Checked
+        mnuStrikeout.Checked = SelStrikeout(rtxtText)
+        mnuAlignLeft.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Left)
+        mnuAlignCenter.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Center)
+        mnuAlignRight.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Right)
+
+        If bFontFocused = False AndAlso cbFont.Text <> SelFont(rtxtText) Then cbFont.Text = SelFont(rtxtText)
+        If bSizeFocused = False AndAlso cbSize.Text <> CStr(SelSize(rtxtText)) Then cbSize.Text = CStr(SelSize(rtxtText))
+    End Sub
+
+    ''' <summary>
+    ''' Inserts the picture at the caret as a PNG picture in rich text.
+    ''' </summary>
+    Private Sub wndAddImage(ByVal strFilename As String)
+        Dim oStream As New System.IO.MemoryStream
+        Dim strRtf As New System.Text.StringBuilder
+
+        Using oImage As Image = Image.FromFile(strFilename)
+            oImage.Save(oStream, System.Drawing.Imaging.ImageFormat.Png)
+            ' The goal size is in twips, 15 to a pixel at 96 dpi.
+            strRtf.Append("{\rtf1{\pict\pngblip\picw" & oImage.Width & "\pich" & oImage.Height)
+            strRtf.Append("\picwgoal" & oImage.Width * 15 & "\pichgoal" & oImage.Height * 15 & " ")
+        End Using
+
+        For Each bByte As Byte In oStream.ToArray()
+            strRtf.Append(bByte.ToString("x2"))
+        Next
+        strRtf.Append("}}")
+
+        Me.rtxtText.SelectedRtf = strRtf.ToString()
     End Sub
 #End Region
 

@@ -632,18 +632,18 @@ Partial Public Class FrmNote
     Private Sub mnuMonths_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMonths.Click
         Dim strItem As String
 
-        strItem = MonthName(Month:=1, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=2, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=3, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=4, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=5, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=6, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=7, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=8, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=9, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=10, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=11, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=12, Abbreviation:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem = MonthName(Month:=1, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=2, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=3, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=4, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=5, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=6, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=7, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=8, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=9, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=10, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=11, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem += MonthName(Month:=12, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
 
         rtxtText.SelectedText = strItem
     End Sub

@@ -180,6 +180,15 @@ Public Const FOF_SILENT As Short = &H4S
         
     End Function
     
+    Public Sub Directory_Create(ByRef strPath As String)
+        ' Descr : Creates the directory, ONLY if it does not exist.
+        ' Name  : Directory_Create()
+        ' Notes : None.
+        
+        If Not Directory.Exists(strPath) Then Directory.CreateDirectory(strPath)
+        
+    End Sub
+    
     ''' <summary>
     ''' The form's handle owns any dialog the shell shows while emptying.
     ''' </summary>

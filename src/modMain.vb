@@ -65,7 +65,7 @@ Module modMain
         
         ' "0" gives False and other numbers or "True" give True; text that is neither raises at
         ' startup.
-        If CBool(INI_GetSetting(strINI_Location, "Window", "AlwaysOnTop", "0")) Then
+        If CBool(INI_GetSetting(strINI_Location, "MainWindow", "AlwaysOnTop", "0")) Then
             wndMain.TopMost = True
             wndMain.mnuAlwaysOnTop.Checked = True
         Else
