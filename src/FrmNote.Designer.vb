@@ -71,6 +71,7 @@ Partial Class FrmNote
     'NOTE: The following procedure is required by the Windows Form Designer
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FrmNote))
         Me.pTitle = New System.Windows.Forms.Panel
         Me.lblTitle = New System.Windows.Forms.Label
         Me.txtTitle = New System.Windows.Forms.TextBox
@@ -240,14 +241,17 @@ Partial Class FrmNote
         '
         Me.picClose.Cursor = System.Windows.Forms.Cursors.Hand
         Me.picClose.Name = "picClose"
+        Me.picClose.Image = CType(resources.GetObject("picClose.Image"), System.Drawing.Image)
         Me.picClose.Size = New System.Drawing.Size(16, 16)
         Me.ttToolTip.SetToolTip(Me.picClose, "Close")
         Me.picMinimize.Cursor = System.Windows.Forms.Cursors.Hand
         Me.picMinimize.Name = "picMinimize"
+        Me.picMinimize.Image = CType(resources.GetObject("picMinimize.Image"), System.Drawing.Image)
         Me.picMinimize.Size = New System.Drawing.Size(16, 16)
         Me.ttToolTip.SetToolTip(Me.picMinimize, "Minimize")
         Me.picLock.Cursor = System.Windows.Forms.Cursors.Hand
         Me.picLock.Name = "picLock"
+        Me.picLock.Image = CType(resources.GetObject("picLock.Image"), System.Drawing.Image)
         Me.picLock.Size = New System.Drawing.Size(16, 16)
         Me.ttToolTip.SetToolTip(Me.picLock, "Lock")
         '
@@ -274,6 +278,7 @@ Partial Class FrmNote
         '
         Me.picSize.Cursor = System.Windows.Forms.Cursors.SizeNWSE
         Me.picSize.Name = "picSize"
+        Me.picSize.Image = CType(resources.GetObject("picSize.Image"), System.Drawing.Image)
         Me.picSize.Size = New System.Drawing.Size(16, 16)
         '
         'pBottom - the edit panel

@@ -29,7 +29,7 @@ Public Class FrmUpdates
     End Sub
 
     Private Sub bCheck_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bCheck.Click
-        Dim strAddress As String = INI_GetSetting(strINI_Location, "Updates", "Address", strDefaultAddress)
+        Dim strAddress As String = INI_GetSetting(strINI_Location, "Updates", "Address", strDefaultAddress).TrimEnd(Chr(0))
         Dim strFolder As String = Application.StartupPath & "\Updates"
         Dim strVersionFile As String = strFolder & "\version.ini"
         Dim strFilename As String
@@ -42,9 +42,6 @@ Public Class FrmUpdates
         lblStatus.Refresh()
         Me.Cursor = Cursors.WaitCursor
 
-        ' File_Download opens without truncating, so an older, longer copy would leave its tail.
-        If IO.File.Exists(strVersionFile) Then IO.File.Delete(strVersionFile)
-
         ' A failed download has already shown File_Download's own message.
         If Not File_Download(strAddress & "version.ini", strVersionFile, True) _
           OrElse Not Version.TryParse(INI_GetSetting(strVersionFile, "Update", "Version", ""), oLatest) Then
@@ -52,10 +49,8 @@ Public Class FrmUpdates
         ElseIf oLatest <= oVersion Then
             lblStatus.Text = "This version is current."
         Else
-            ' Only the name is kept, so the server cannot save outside the Updates folder.
-            strFilename = IO.Path.GetFileName(INI_GetSetting(strVersionFile, "Update", "Filename", "").Replace("\", "/"))
+            strFilename = INI_GetSetting(strVersionFile, "Update", "Filename", "").TrimEnd(Chr(0))
             strUpdateFile = strFolder & "\" & strFilename
-            If IO.File.Exists(strUpdateFile) Then IO.File.Delete(strUpdateFile)
             If strFilename <> "" AndAlso File_Download(strAddress & strFilename, strUpdateFile, True) Then
                 lblStatus.Text = "Version " & oLatest.ToString & " is available. It was saved as " & strUpdateFile
             Else

@@ -145,7 +145,7 @@ Public Const FOF_SILENT As Short = &H4S
                 
             Loop
             
-            Dim fsUpdate As System.IO.FileStream = New System.IO.FileStream(strLocationToStoreFilename, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+            Dim fsUpdate As System.IO.FileStream = New System.IO.FileStream(strLocationToStoreFilename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             
             fsUpdate.Write(tReadBuffer, 0, iNumberOfBytesRead)
             
