@@ -212,11 +212,11 @@ Partial Class FrmNote
         '
         'pTitle
         '
-        Me.pTitle.Controls.Add(Me.lblTitle)
-        Me.pTitle.Controls.Add(Me.txtTitle)
         Me.pTitle.Controls.Add(Me.picLock)
         Me.pTitle.Controls.Add(Me.picMinimize)
         Me.pTitle.Controls.Add(Me.picClose)
+        Me.pTitle.Controls.Add(Me.lblTitle)
+        Me.pTitle.Controls.Add(Me.txtTitle)
         Me.pTitle.ContextMenuStrip = Me.cmTitle
         Me.pTitle.Location = New System.Drawing.Point(0, 0)
         Me.pTitle.Name = "pTitle"
