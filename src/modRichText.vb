@@ -35,33 +35,47 @@ Module modRichText
 
     End Sub
 
+    ''' <summary>
+    ''' The selection's font or, when the selection has no single font (as under Mono once its
+    ''' characters were styled one at a time), the font of its first character.
+    ''' </summary>
+    Private Function SelectionFontOf(ByVal RTBName As RichTextBox) As Font
+        Dim intStart As Integer = RTBName.SelectionStart
+        Dim intLength As Integer = RTBName.SelectionLength
+
+        If RTBName.SelectionFont IsNot Nothing Then Return RTBName.SelectionFont
+        RTBName.Select(intStart, 1)
+        SelectionFontOf = RTBName.SelectionFont
+        RTBName.Select(intStart, intLength)
+    End Function
+
     'You may add any choice from font style as your need.
     Public Property SelFont(ByVal RTBName As RichTextBox) As String
         Get
             ' The getters and the whole-selection setters expect one font across the selection.
             ' SelectionFont is Nothing when the selection spans several fonts.
-            Return RTBName.SelectionFont.Name 'Font name is insensitive to case, so this can be checked!
+            Return SelectionFontOf(RTBName).Name 'Font name is insensitive to case, so this can be checked!
         End Get
         Set(ByVal strFont As String)
             ' Applies to the whole selection at once, using the size and style of the current
             ' SelectionFont.
-            RTBName.SelectionFont = New Font(strFont, RTBName.SelectionFont.Size, RTBName.SelectionFont.Style)
+            RTBName.SelectionFont = New Font(strFont, SelectionFontOf(RTBName).Size, SelectionFontOf(RTBName).Style)
         End Set
     End Property
     Public Property SelSize(ByVal RTBName As RichTextBox) As Integer
         Get
             ' SelectionFont.Size is a Single, so it is rounded to a whole number here. Example:
             ' 10.5 becomes 10.
-            Return RTBName.SelectionFont.Size
+            Return SelectionFontOf(RTBName).Size
         End Get
         Set(ByVal intSize As Integer)
-            RTBName.SelectionFont = New Font(RTBName.SelectionFont.FontFamily, intSize, RTBName.SelectionFont.Style)
+            RTBName.SelectionFont = New Font(SelectionFontOf(RTBName).FontFamily, intSize, SelectionFontOf(RTBName).Style)
         End Set
     End Property
 
     Public Property SelBold(ByVal RTBName As RichTextBox) As Boolean
         Get
-            Return RTBName.SelectionFont.Bold
+            Return SelectionFontOf(RTBName).Bold
         End Get
         Set(ByVal value As Boolean)
             SelStyle(RTBName, FontStyle.Bold, value)
@@ -70,7 +84,7 @@ Module modRichText
 
     Public Property SelUnderline(ByVal RTBName As RichTextBox) As Boolean
         Get
-            Return RTBName.SelectionFont.Underline
+            Return SelectionFontOf(RTBName).Underline
         End Get
         Set(ByVal value As Boolean)
             SelStyle(RTBName, FontStyle.Underline, value)
@@ -80,7 +94,7 @@ Module modRichText
 
     Public Property SelStrikeout(ByVal RTBName As RichTextBox) As Boolean
         Get
-            Return RTBName.SelectionFont.Strikeout
+            Return SelectionFontOf(RTBName).Strikeout
         End Get
         Set(ByVal value As Boolean)
             SelStyle(RTBName, FontStyle.Strikeout, value)
@@ -89,7 +103,7 @@ Module modRichText
 
     Public Property SelItalic(ByVal RTBName As RichTextBox) As Boolean
         Get
-            Return RTBName.SelectionFont.Italic
+            Return SelectionFontOf(RTBName).Italic
         End Get
         Set(ByVal value As Boolean)
             SelStyle(RTBName, FontStyle.Italic, value)
