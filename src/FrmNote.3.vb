@@ -857,6 +857,7 @@ Partial Public Class FrmNote
                     wndMain.lstvRemember.Items.RemoveAt(intListCount)
                 End If
             Next
+            ListView_Save(wndMain.lstvRemember, Application.StartupPath & "\remembered.lst")
             ' Set value that the document does not change
             bHasChanged = False
             ' Close the window
