@@ -13,7 +13,7 @@ if [ -z "${DISPLAY:-}" ]; then
     export DISPLAY=:97
     sleep 1
 fi
-mono tests/bin/runner/nunit3-console.exe tests/bin/PinNotes.Tests.dll --inprocess --noresult --noheader "$@" | tee tests/bin/tests.log
+timeout 1500 mono tests/bin/runner/nunit3-console.exe tests/bin/PinNotes.Tests.dll --inprocess --noresult --noheader "$@" | tee tests/bin/tests.log
 rc=${PIPESTATUS[0]}
 [ -n "${xvfb:-}" ] && kill $xvfb
 summary=$(grep -m1 "Test Count:" tests/bin/tests.log)
