@@ -64,7 +64,7 @@ Public MustInherit Class PinNotesTest
         Dim tmrAnswer As New Timer With {.Interval = 100}
         AddHandler tmrAnswer.Tick,
             Sub()
-                For Each oForm As Form In Application.OpenForms
+                For Each oForm As Form In Application.OpenForms.Cast(Of Form).Reverse()
                     If oForm.Modal And oForm.Visible Then
                         Dim oButton As Button = FindControls(Of Button)(oForm).FirstOrDefault(Function(b) b.Text.Replace("&", "") = strButton And b.Visible)
                         If oButton IsNot Nothing Then
