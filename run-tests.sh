@@ -11,7 +11,7 @@ bash printer.sh
 if [ -z "${DISPLAY:-}" ]; then
     Xvfb :97 -screen 0 1280x1024x24 >/dev/null 2>&1 & xvfb=$!
     export DISPLAY=:97
-    sleep 1
+    for i in $(seq 50); do [ -e /tmp/.X11-unix/X97 ] && break; sleep 0.2; done
 fi
 timeout 1500 mono tests/bin/runner/nunit3-console.exe tests/bin/PinNotes.Tests.dll --inprocess --noresult --noheader "$@" | tee tests/bin/tests.log
 rc=${PIPESTATUS[0]}

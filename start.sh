@@ -10,7 +10,7 @@ bash printer.sh
 if [ -z "${DISPLAY:-}" ]; then
     Xvfb :99 -screen 0 1280x1024x24 >/dev/null 2>&1 &
     export DISPLAY=:99
-    sleep 1
+    for i in $(seq 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.2; done
 fi
 cd src/bin/Debug
 exec mono PinNotes.exe "$@"

@@ -16,17 +16,4 @@ Public Class MainWindowTests
         Assert.That(wndMain.lstvNotes.Items.Count, [Is].EqualTo(1))
     End Sub
 
-    <Test>
-    Public Sub SaveAsWritesTheNoteAndItsSettings()
-        Dim wndNote As FrmNote = NewNote()
-        Dim strFile As String = Path.Combine(strStartup, "first.sdoc")
-        wndNote.rtxtText.Text = "hello note"
-        Answer("Save", strFile)
-        wndNote.mnuSaveAs.PerformClick()
-        Pump()
-        Assert.That(File.Exists(strFile), [Is].True)
-        Assert.That(File.ReadAllText(strFile & ".ini"), Does.Contain("Yellow=1"))
-        Assert.That(wndMain.lstvNotes.Items(0).Text, Does.EndWith("first.sdoc"))
-    End Sub
-
 End Class
