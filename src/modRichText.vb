@@ -59,7 +59,8 @@ Module modRichText
         Set(ByVal strFont As String)
             ' Applies to the whole selection at once, using the size and style of the current
             ' SelectionFont.
-            RTBName.SelectionFont = New Font(strFont, SelectionFontOf(RTBName).Size, SelectionFontOf(RTBName).Style)
+            Dim oFont As Font = SelectionFontOf(RTBName)
+            RTBName.SelectionFont = New Font(strFont, oFont.Size, oFont.Style)
         End Set
     End Property
     Public Property SelSize(ByVal RTBName As RichTextBox) As Integer
@@ -69,7 +70,8 @@ Module modRichText
             Return SelectionFontOf(RTBName).Size
         End Get
         Set(ByVal intSize As Integer)
-            RTBName.SelectionFont = New Font(SelectionFontOf(RTBName).FontFamily, intSize, SelectionFontOf(RTBName).Style)
+            Dim oFont As Font = SelectionFontOf(RTBName)
+            RTBName.SelectionFont = New Font(oFont.FontFamily, intSize, oFont.Style)
         End Set
     End Property
 
