@@ -277,11 +277,7 @@ int DeleteFileA(const char *file)
 
 int PathFileExistsA(const char *file)
 {
-    char *path = unix_path(file);
-    struct stat st;
-    int r = stat(path, &st);
-    free(path);
-    return r == 0;
+    return GetFileAttributesA(file) != INVALID_FILE_ATTRIBUTES;
 }
 
 /* ------------------------------------------------------------ shell32 */
