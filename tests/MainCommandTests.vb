@@ -102,7 +102,7 @@ Public Class MainCommandTests
         INI_SaveSetting(strINI_Location, "Colours", "TitleColour", "-16776961")
         INI_SaveSetting(strINI_Location, "RecentFilenames", "Filename1", "/tmp/recent.sdoc")
         Dim strLoaded As String = ""
-        WhenOpen(Of FrmOptions)(
+        OnDialog(Of FrmOptions)(
             Sub(o)
                 strLoaded = String.Join(",", CInt(o.txtNotes.Text), o.rbBlue.Checked, o.rbT50.Checked, o.chkShowColumnHeaders.Checked, o.chkShowConfirmation.Checked, o.picTitleColour.BackColor.ToArgb(), o.bResetRecentFilenames.Enabled)
                 o.txtNotes.Text = "12"
@@ -128,7 +128,7 @@ Public Class MainCommandTests
         Dim strBefore As String = File.ReadAllText(strSettings)
         Dim strErrors As New List(Of String)
         Dim bStillOpen As Boolean
-        WhenOpen(Of FrmOptions)(
+        OnDialog(Of FrmOptions)(
             Sub(o)
                 For Each strBad As String In {"many", "-3"}
                     o.txtNotes.Text = strBad
@@ -150,13 +150,13 @@ Public Class MainCommandTests
     Public Sub AboutShowsTheVersionAndItsLinksCloseIt()
         Dim oInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(GetType(FrmAbout).Assembly.Location)
         Dim strVersion As String = ""
-        WhenOpen(Of FrmAbout)(
+        OnDialog(Of FrmAbout)(
             Sub(o)
                 strVersion = o.lblVersion.Text
                 Click(o.llWebsite)
             End Sub)
         wndMain.mnuAbout.PerformClick()
-        WhenOpen(Of FrmAbout)(Sub(o) Click(o.llEmail))
+        OnDialog(Of FrmAbout)(Sub(o) Click(o.llEmail))
         wndMain.mnuAbout.PerformClick()
         wndMain.mnuAboutWindows.PerformClick()
         wndMain.mnuForum.PerformClick()
@@ -176,7 +176,7 @@ Public Class MainCommandTests
         File.WriteAllText(Path.Combine(strServed, "version.ini"), "[Update]" & vbLf & "Version=9.9.0" & vbLf & "Filename=PinNotes-9.9.0.txt" & vbLf)
         Dim oServer As Process = StartServer(strServed)
         Dim strStatus As New List(Of String)
-        WhenOpen(Of FrmUpdates)(
+        OnDialog(Of FrmUpdates)(
             Sub(o)
                 o.bCheck.PerformClick()
                 strStatus.Add(o.lblStatus.Text)
@@ -220,21 +220,6 @@ Public Class MainCommandTests
         Next
         Return oServer
     End Function
-
-    ''' <summary>
-    ''' Runs oAction on the dialog of type T once it is shown, from inside its modal loop.
-    ''' </summary>
-    Private Sub WhenOpen(Of T As Form)(ByVal oAction As Action(Of T))
-        Dim tmrWait As New Timer With {.Interval = 100}
-        AddHandler tmrWait.Tick,
-            Sub()
-                Dim oForm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
-                If oForm Is Nothing Then Exit Sub
-                tmrWait.Dispose()
-                oAction(oForm)
-            End Sub
-        tmrWait.Start()
-    End Sub
 
     Private Sub Click(ByVal oControl As Control, Optional ByVal intTimes As Integer = 1)
         Dim oPoint As Point = oControl.PointToScreen(New Point(5, 5))

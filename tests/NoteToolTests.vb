@@ -1,18 +1,6 @@
 Public Class NoteToolTests
     Inherits PinNotesTest
 
-    Private Sub OnDialog(Of T As Form)(ByVal oAct As Action(Of T))
-        Dim tmrDialog As New Timer With {.Interval = 100}
-        AddHandler tmrDialog.Tick,
-            Sub()
-                Dim oForm As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                If oForm Is Nothing Then Exit Sub
-                tmrDialog.Dispose()
-                oAct(oForm)
-            End Sub
-        tmrDialog.Start()
-    End Sub
-
     Private Function TitleColours(ByVal wndNote As FrmNote, Optional ByVal intMilliseconds As Integer = 1600) As List(Of Color)
         Dim oSeen As New List(Of Color)
         Dim dtEnd As Date = Now.AddMilliseconds(intMilliseconds)

@@ -82,6 +82,21 @@ Public MustInherit Class PinNotesTest
 
     Protected strSeen As String = ""
 
+    ''' <summary>
+    ''' Runs oAction on the dialog of type T once it is shown, from inside its modal loop.
+    ''' </summary>
+    Protected Sub OnDialog(Of T As Form)(ByVal oAction As Action(Of T))
+        Dim tmrWait As New Timer With {.Interval = 100}
+        AddHandler tmrWait.Tick,
+            Sub()
+                Dim oForm As T = Application.OpenForms.OfType(Of T).FirstOrDefault(Function(f) f.Visible)
+                If oForm Is Nothing Then Exit Sub
+                tmrWait.Dispose()
+                oAction(oForm)
+            End Sub
+        tmrWait.Start()
+    End Sub
+
     Protected Function FindControls(Of T As Control)(ByVal oParent As Control) As IEnumerable(Of T)
         Dim oFound As New List(Of T)
         For Each oChild As Control In oParent.Controls
