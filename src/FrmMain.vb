@@ -1150,6 +1150,7 @@ Public Class FrmMain
             strMessage = "It has been detected that you had " & intDeleted & " dead entries in the list." + vbNewLine + vbNewLine
             strMessage = strMessage + "These items have been removed." + vbNewLine
             MsgBox(strMessage, MsgBoxStyle.Information, "Remove Dead Entries Information")
+            ListView_Save(Me.lstvRemember, Application.StartupPath & "\remembered.lst")
         End If
     End Sub
     Private Sub mnuRemoveDuplicateFilenames_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveDuplicateFilenames.Click
@@ -1183,6 +1184,7 @@ Public Class FrmMain
             strMessage = "It has been detected that you had " & intDeleted & " duplicate entries in the list." + vbNewLine + vbNewLine
             strMessage = strMessage + "These items have been removed." + vbNewLine
             MsgBox(strMessage, MsgBoxStyle.Information, "Remove Duplicate Entries Information")
+            ListView_Save(Me.lstvRemember, Application.StartupPath & "\remembered.lst")
         End If
     End Sub
 

@@ -583,7 +583,7 @@ Partial Public Class FrmNote
 #Region "Edit Menu"
 
     Private Sub mnuFindReplace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuFindReplace.Click
-        Dim wndFrmFindReplace As New FrmFindReplace
+        Dim wndFrmFindReplace As FrmFindReplace = wndFindReplace
 
         ' Show the general form
         wndFrmFindReplace.ShowWindow(Me)

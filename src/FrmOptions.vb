@@ -221,7 +221,7 @@ Public Class FrmOptions
                     wndMain.mnuShowListCurrent_Click(Nothing, New System.EventArgs)
                 End If
                 If wndMain.mnuShowListRemember.Checked = True Then
-                    wndMain.mnuShowListCurrent_Click(Nothing, New System.EventArgs)
+                    wndMain.mnuShowListRemember_Click(Nothing, New System.EventArgs)
                 End If
                 INI_SaveSetting(strINI_Location, "MainWindow", "ShowButtons", CInt(chkShowButtons.Checked))
             End If

@@ -25,7 +25,9 @@ Public Class FrmProperties
     ''' </summary>
     Public Sub wndLoadProperties(ByVal oRichTextBox As RichTextBox)
 
-        Dim strContents As String = oRichTextBox.Text
+        ' The counters split lines on vbNewLine; a RichTextBox separates them with LF alone (Mono
+        ' keeps a CR LF that it was given).
+        Dim strContents As String = Replace(Replace(oRichTextBox.Text, vbCrLf, vbLf), vbLf, vbNewLine)
 
         wndAddInfo("Characters (with spaces):", string_CharsSpaces(strContents))
         wndAddInfo("Characters (no spaces):", string_CharsNoSpaces(strContents))

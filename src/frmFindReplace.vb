@@ -139,8 +139,8 @@ Partial Public Class FrmFindReplace
         Dim Start As Integer
         Dim bFound As Boolean
 
-        'set start point for detecting the next one
-        Start = oWindow.rtxtText.SelectionStart + oWindow.rtxtText.SelectionLength
+        'set start point for detecting the next one (InStr counts from 1)
+        Start = oWindow.rtxtText.SelectionStart + oWindow.rtxtText.SelectionLength + 1
 
         ' call Find function to locate text
         bFound = wndFind(cbFind.Text, Start)

@@ -102,10 +102,14 @@ Public Class MainCommandTests
         INI_SaveSetting(strINI_Location, "Colours", "TitleColour", "-16776961")
         INI_SaveSetting(strINI_Location, "RecentFilenames", "Filename1", "/tmp/recent.sdoc")
         Dim strLoaded As String = ""
+        Dim strListAfterApply As String = ""
+        wndMain.mnuShowListRemember.PerformClick()
         OnDialog(Of FrmOptions)(
             Sub(o)
                 strLoaded = String.Join(",", CInt(o.txtNotes.Text), o.rbBlue.Checked, o.rbT50.Checked, o.chkShowColumnHeaders.Checked, o.chkShowConfirmation.Checked, o.picTitleColour.BackColor.ToArgb(), o.bResetRecentFilenames.Enabled)
                 o.txtNotes.Text = "12"
+                o.bApply.PerformClick()
+                strListAfterApply = wndMain.lblTitle.Text
                 o.rbGreen.Checked = True
                 o.chkShowButtons.Checked = False
                 Click(o.lblRecentFilenames)
@@ -116,6 +120,7 @@ Public Class MainCommandTests
             End Sub)
         wndMain.mnuOptions.PerformClick()
         Assert.That(strLoaded, [Is].EqualTo("7,True,True,True,False,-16776961,True"))
+        Assert.That(strListAfterApply, [Is].EqualTo("PinNotes - [Remembered]"))
         Assert.That(File.ReadAllText(strSettings), Does.Contain("MaximumNotes=12").And.Contain("StyleGreen=-1").And.Contain("StyleBlue=0").And.Contain("ShowButtons=0").And.Contain("TitleColour=-2180985").And.Not.Contain("recent.sdoc"))
         Assert.That(wndMain.bNew.Visible, [Is].False)
         Assert.That(wndMain.pTitle.BackColor.ToArgb(), [Is].EqualTo(-2180985))

@@ -145,19 +145,27 @@ Public Class NoteToolTests
         Dim strAfterReplace As String = ""
         Dim strFinds As String() = Nothing
         wndNote.rtxtText.Text = "cat dog cat dog cat"
+        wndNote.rtxtText.Select(0, 0)
         OnDialog(Of FrmFindReplace)(
             Sub(wndFind)
                 wndFind.cbFind.Text = "dog"
-                wndFind.bFind.PerformClick()
-                oSelections.Add(wndNote.rtxtText.SelectionStart & ":" & wndNote.rtxtText.SelectedText)
-                wndFind.bFindNext.PerformClick()
-                oSelections.Add(wndNote.rtxtText.SelectionStart & ":" & wndNote.rtxtText.SelectedText)
+                For intTimes As Integer = 1 To 2
+                    Dim tmrError As Timer = Answer("OK")
+                    wndFind.bFindNext.PerformClick()
+                    tmrError.Dispose()
+                    oSelections.Add(wndNote.rtxtText.SelectionStart & ":" & wndNote.rtxtText.SelectedText)
+                Next
                 wndFind.cbFind.Text = "cat"
                 wndFind.cbReplace.Text = "cow"
                 wndNote.rtxtText.Select(0, 0)
                 wndFind.bReplace.PerformClick()
                 strAfterReplace = wndNote.rtxtText.Text
                 wndFind.bReplaceAll.PerformClick()
+                wndFind.bClose.PerformClick()
+            End Sub)
+        wndNote.mnuFindReplace.PerformClick()
+        OnDialog(Of FrmFindReplace)(
+            Sub(wndFind)
                 strFinds = wndFind.cbFind.Items.Cast(Of String).ToArray()
                 wndFind.bClose.PerformClick()
             End Sub)
@@ -195,7 +203,7 @@ Public Class NoteToolTests
 
     <Test>
     Public Sub PropertiesShowCountsOfTheNoteText()
-        Dim oRows As Dictionary(Of String, String) = Properties("One two." & vbTab & "Three four. Five" & vbCrLf & vbCrLf & "Six")
+        Dim oRows As Dictionary(Of String, String) = Properties("One two." & vbTab & "Three four. Five" & vbLf & vbLf & "Six")
         Assert.That(oRows("Characters (with spaces):"), [Is].EqualTo("32"))
         Assert.That(oRows("Characters (no spaces):"), [Is].EqualTo("29"))
         Assert.That(oRows("Words:"), [Is].EqualTo("5"))

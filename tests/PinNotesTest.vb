@@ -58,9 +58,10 @@ Public MustInherit Class PinNotesTest
 
     ''' <summary>
     ''' In the next dialog that opens, types strText into its file name box (if given) and clicks
-    ''' the button captioned strButton. The dialog's caption and texts are kept in strSeen.
+    ''' the button captioned strButton. The dialog's caption and texts are kept in strSeen. Disposing
+    ''' the timer it returns stops waiting.
     ''' </summary>
-    Protected Sub Answer(ByVal strButton As String, Optional ByVal strText As String = Nothing)
+    Protected Function Answer(ByVal strButton As String, Optional ByVal strText As String = Nothing) As Timer
         Dim tmrAnswer As New Timer With {.Interval = 100}
         AddHandler tmrAnswer.Tick,
             Sub()
@@ -78,7 +79,8 @@ Public MustInherit Class PinNotesTest
                 Next
             End Sub
         tmrAnswer.Start()
-    End Sub
+        Return tmrAnswer
+    End Function
 
     Protected strSeen As String = ""
 

@@ -156,11 +156,13 @@ Public Class ProgramTests
         wndMain.mnuRemoveDuplicateFilenames.PerformClick()
         Assert.That(strSeen, Does.StartWith("Remove Duplicate Entries"))
         Assert.That(wndMain.lstvRemember.Items.Cast(Of ListViewItem).Select(Function(i) i.Text), [Is].EqualTo({"kept", "gone again", "other gone"}))
+        Assert.That(File.ReadAllText(strList), Does.Contain("gone again").And.Not.Contain("kept again"))
 
         Answer("OK")
         wndMain.mnuRemoveDeadFilenames.PerformClick()
         Assert.That(strSeen, Does.StartWith("Remove Dead Entries"))
         Assert.That(wndMain.lstvRemember.Items.Cast(Of ListViewItem).Select(Function(i) i.Text), [Is].EqualTo({"kept"}))
+        Assert.That(File.ReadAllText(strList), Does.Contain("kept").And.Not.Contain("gone"))
     End Sub
 
     <Test>
