@@ -13,4 +13,6 @@ if [ -z "${DISPLAY:-}" ]; then
     for i in $(seq 50); do [ -e /tmp/.X11-unix/X99 ] && break; sleep 0.2; done
 fi
 cd src/bin/Debug
-exec mono PinNotes.exe "$@"
+# Mono's runtime under the name PinNotes, so that the process list shows PinNotes as on Windows.
+[ -e PinNotes ] || cp "$(readlink -f "$(command -v mono)")" PinNotes
+exec ./PinNotes PinNotes.exe "$@"

@@ -1087,9 +1087,11 @@ Public Class FrmMain
 
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form before the focused control. With no standard
-    ''' border, Alt+Space opens cmTitleMenu under the system icon in place of the window menu.
+    ''' border, Alt+Space opens cmTitleMenu under the system icon in place of the window menu, when
+    ''' Space comes up: a menu dropped down while Space is down ends the program under Mono once Alt
+    ''' is released.
     ''' </summary>
-    Private Sub FrmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub FrmMain_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyUp
         If e.Alt = True Then
             If e.KeyCode = Keys.Space Then
                 Dim pos As Point
@@ -1099,6 +1101,8 @@ Public Class FrmMain
                 Me.cmTitleMenu.Show(Me.pTitle, pos)
             End If
         End If
+    End Sub
+    Private Sub FrmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Escape hides the window to the tray, as picSysTray does.
         If e.KeyCode = Keys.Escape Then
             Me.Hide()

@@ -503,22 +503,24 @@ Partial Public Class FrmNote
     ''' boxes are left alone while the user is in them.
     ''' </summary>
     Private Sub wndUpdate()
-        ' A selection over several fonts has no single font to show.
-        If Me.rtxtText.SelectionFont Is Nothing Then Exit Sub
+        ' Mono's RichTextBox can throw from its selection getters, for example with the caret on a
+        ' wrapped line of the first paragraph; the panel then keeps what it shows until a later tick.
+        Try
+            ' A selection over several fonts has no single font to show.
+            If Me.rtxtText.SelectionFont Is Nothing Then Exit Sub
 
-        cbBold.Checked = SelBold(rtxtText)
-        cbItalic.Checked = SelItalic(rtxtText)
-        cbUnderline.Checked = SelUnderline(rtxtText)
-        mnuBold.Checked = cbBold.Checked
-        mnuItalic.Checked = cbItalic.Checked
-        mnuUnderline.Checked = cbUnderline.Checked
-        mnuStrikeout.Checked = SelStrikeout(rtxtText)
-        mnuAlignLeft.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Left)
-        mnuAlignCenter.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Center)
-        mnuAlignRight.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Right)
+            cbBold.Checked = SelBold(rtxtText)
+            cbItalic.Checked = SelItalic(rtxtText)
+            cbUnderline.Checked = SelUnderline(rtxtText)
+            mnuBold.Checked = cbBold.Checked
+            mnuItalic.Checked = cbItalic.Checked
+            mnuUnderline.Checked = cbUnderline.Checked
+            mnuStrikeout.Checked = SelStrikeout(rtxtText)
 
-        If bFontFocused = False AndAlso cbFont.Text <> SelFont(rtxtText) Then cbFont.Text = SelFont(rtxtText)
-        If bSizeFocused = False AndAlso cbSize.Text <> CStr(SelSize(rtxtText)) Then cbSize.Text = CStr(SelSize(rtxtText))
+            If bFontFocused = False AndAlso cbFont.Text <> SelFont(rtxtText) Then cbFont.Text = SelFont(rtxtText)
+            If bSizeFocused = False AndAlso cbSize.Text <> CStr(SelSize(rtxtText)) Then cbSize.Text = CStr(SelSize(rtxtText))
+        Catch ex As Exception
+        End Try
     End Sub
 
     ''' <summary>

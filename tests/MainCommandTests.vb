@@ -72,6 +72,19 @@ Public Class MainCommandTests
         Assert.That(wndMain.picClose.Visible Or wndMain.picMinimize.Visible, [Is].False)
         wndMain.mnuLock.PerformClick()
         Assert.That(wndMain.picClose.Visible And wndMain.picMinimize.Visible, [Is].True)
+        ' Alt+Space, typed into the focused window and read by a message loop like Main's.
+        Click(wndMain.lblStatus)
+        Process.Start("xdotool", "keydown alt key space sleep 0.5 keyup alt")
+        Dim oLoop As New ApplicationContext
+        Dim tmrStop As New Timer With {.Interval = 1500}
+        AddHandler tmrStop.Tick, Sub() oLoop.ExitThread()
+        tmrStop.Start()
+        Application.Run(oLoop)
+        tmrStop.Dispose()
+        Assert.That(wndMain.cmTitleMenu.Visible, [Is].True)
+        wndMain.mnuWinshade.PerformClick()
+        Assert.That(wndMain.Height, [Is].EqualTo(wndMain.pTitle.Height))
+        wndMain.mnuWinshade.PerformClick()
         Xdo("key --window " & wndMain.Handle.ToInt64() & " Escape")
         Assert.That(wndMain.Visible, [Is].False)
         wndMain.mnuOpen.PerformClick()

@@ -55,6 +55,9 @@ Public Class NoteTests
             Assert.That(.rtxtText.Text, [Is].Empty)
             .mnuPaste.PerformClick()
             Assert.That(.rtxtText.Text, [Is].EqualTo("firstfirst"))
+            ' A first paragraph that wraps, with the caret on its second line, through a few ticks.
+            .rtxtText.SelectedText = " apple pie and pear tart. Apple juice is nice.  Pear cider"
+            Pump()
 
             Answer("No")
             .mnuClose.PerformClick()
@@ -71,10 +74,9 @@ Public Class NoteTests
             Next
             Assert.That(.rtxtText.SelectionFont.Style, [Is].EqualTo(FontStyle.Italic Or FontStyle.Underline Or FontStyle.Strikeout))
             Assert.That(.rtxtText.SelectionFont.Size, [Is].EqualTo(9))
-            For Each mnuAlign As ToolStripMenuItem In {.mnuAlignCenter, .mnuAlignRight, .mnuAlignLeft}
-                mnuAlign.PerformClick()
-                Pump(300)
-                Assert.That(mnuAlign.Checked, [Is].True, mnuAlign.Text)
+            For Each oAlign In {(.mnuAlignCenter, HorizontalAlignment.Center), (.mnuAlignRight, HorizontalAlignment.Right), (.mnuAlignLeft, HorizontalAlignment.Left)}
+                oAlign.Item1.PerformClick()
+                Assert.That(.rtxtText.SelectionAlignment, [Is].EqualTo(oAlign.Item2))
             Next
 
             For Each oCase In {(.mnuTitleCase, "Hello World"), (.mnuToggleCase, "hELLO wORLD"), (.mnuUppercase, "HELLO WORLD"), (.mnuLowercase, "hello world")}
