@@ -130,7 +130,9 @@ Partial Public Class FrmFindReplace
 
         ' if window is successful, and the close button is checked
         If bSuccess Then
-            If chkCloseWindow.Checked Then Hide()
+            ' Under Mono, Hide right after the focus moved to the note leaves the other windows
+            ' disabled. Close ends the dialog without disposing it, as it was shown with ShowDialog.
+            If chkCloseWindow.Checked Then Close()
             Exit Sub
         End If
     End Sub

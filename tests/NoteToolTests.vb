@@ -145,6 +145,15 @@ Public Class NoteToolTests
         Dim strAfterReplace As String = ""
         Dim strFinds As String() = Nothing
         wndNote.rtxtText.Text = "cat dog cat dog cat"
+        OnDialog(Of FrmFindReplace)(
+            Sub(wndFind)
+                wndFind.chkCloseWindow.Checked = True
+                wndFind.cbFind.Text = "dog"
+                wndFind.bFind.PerformClick()
+            End Sub)
+        wndNote.mnuFindReplace.PerformClick()
+        Assert.That(wndFindReplace.Visible, [Is].False)
+        Assert.That(wndNote.Enabled And wndMain.Enabled, [Is].True)
         wndNote.rtxtText.Select(0, 0)
         OnDialog(Of FrmFindReplace)(
             Sub(wndFind)
