@@ -208,6 +208,7 @@ Public Class FrmMain
             strMessage = "You have reached the maximum number of notes that can be used." + vbNewLine + vbNewLine
             strMessage = strMessage + "This function will not continue." + vbNewLine
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Error Opening New Note")
+            wndNew.Dispose()
             Exit Sub
         End If
 
@@ -528,7 +529,7 @@ Public Class FrmMain
 
         ' A window whose corner lies past the primary screen's working area is pulled back to sit
         ' 16 px inside the edge.
-        If Me.Left > Screen.PrimaryScreen.WorkingArea.Width Then Me.Left = Screen.PrimaryScreen.Bounds.Width - Me.Width - 16
+        If Me.Left > Screen.PrimaryScreen.WorkingArea.Width Then Me.Left = Screen.PrimaryScreen.WorkingArea.Width - Me.Width - 16
         If Me.Top > Screen.PrimaryScreen.WorkingArea.Height Then Me.Top = Screen.PrimaryScreen.WorkingArea.Height - Me.Height - 16
         Me.Focus()
     End Sub
@@ -661,6 +662,7 @@ Public Class FrmMain
             strMessage = "You have reached the maximum number of notes that can be used." + vbNewLine + vbNewLine
             strMessage = strMessage + "This function will not continue." + vbNewLine
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Error Opening New Note")
+            wndNew.Dispose()
             Exit Sub
         End If
 
@@ -1051,6 +1053,7 @@ Public Class FrmMain
             strMessage = "You have reached the maximum number of notes that can be used." + vbNewLine + vbNewLine
             strMessage = strMessage + "This function will not continue." + vbNewLine
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Error Opening New Note")
+            wndNew.Dispose()
             Exit Sub
         End If
 

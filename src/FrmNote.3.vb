@@ -279,8 +279,8 @@ Partial Public Class FrmNote
         End If
         ' Fix the minimum height
         wndSetupMinSize()
-        ' Flag the note is sizing
-        bSizing = True
+        ' Unflag the note is sizing
+        bSizing = False
     End Sub
 
 

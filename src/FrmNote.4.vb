@@ -33,7 +33,7 @@ Partial Public Class FrmNote
 
             With ofDialog
                 .Title = "Insert Text From Document..."
-                .InitialDirectory = System.Environment.SpecialFolder.Personal.ToString
+                .InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
                 .FileName = ""
                 .Filter = "Text Document|*.txt"
                 .FilterIndex = 1
@@ -64,6 +64,8 @@ Partial Public Class FrmNote
 
         Catch ex As Exception
 
+            ' A failed read would leave the file open; closing it lets later inserts open number 1.
+            FileClose(1)
             sErrMessage = "An error occured while while trying to insert the text." & ControlChars.NewLine & ControlChars.NewLine
             sErrMessage &= "This function will not continue." & ControlChars.NewLine
             MsgBox(sErrMessage, MsgBoxStyle.Exclamation, "Insert Text Error")

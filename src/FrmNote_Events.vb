@@ -335,6 +335,7 @@ Partial Public Class FrmNote
             strMessage &= ("This function will not continue." & Constants.vbCrLf)
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Error Opening New Note")
+            wndNote.Dispose()
         Else
             wndNote.Show()
         End If

@@ -140,10 +140,9 @@ Public Class FrmOptions
     Private Sub bApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bApply.Click
         Dim strTmp As String
         ' OrElse stops CType from running on non-numeric text. Zero passes the check. A numeric
-        ' string beyond Integer range passes IsNumeric but throws OverflowException in the
-        ' conversion. Nothing is saved before this check, so rejected input leaves the INI file
-        ' untouched.
-        If Not IsNumeric(txtNotes.Text) OrElse CType(txtNotes.Text, Integer) < 0 Then
+        ' string beyond Integer range passes IsNumeric, so it is compared as a Double and rejected.
+        ' Nothing is saved before this check, so rejected input leaves the INI file untouched.
+        If Not IsNumeric(txtNotes.Text) OrElse CType(txtNotes.Text, Double) < 0 OrElse CType(txtNotes.Text, Double) > Integer.MaxValue Then
             strTmp = "The value you have entered into the 'Maximum Notes' field is invalid." & vbNewLine & vbNewLine
             strTmp += "Please check the value you have entered before continuing." & vbNewLine
             MsgBox(strTmp, MsgBoxStyle.Exclamation, "Saving Preferences Error")

@@ -114,8 +114,8 @@ Public Const FOF_SILENT As Short = &H4S
         ' Date  : 8/16/2007
         
         Dim tReadBuffer(100000) As Byte
-        ' VB array bounds are inclusive, so the buffer holds 100,001 bytes and this is the total
-        ' room the download may fill.
+        ' VB array bounds are inclusive, so the buffer holds 100,001 bytes and this is the room
+        ' the first reads may fill.
         Dim iNumberOfBytesToRead As Integer = tReadBuffer.Length
         Dim iNumberOfBytesRead As Integer = 0
         
@@ -142,6 +142,12 @@ Public Const FOF_SILENT As Short = &H4S
                 
                 iNumberOfBytesRead = iNumberOfBytesRead + iNumberOfBytesJustRead
                 iNumberOfBytesToRead = iNumberOfBytesToRead - iNumberOfBytesJustRead
+                
+                ' A full buffer is doubled, so a file of any length is read to its end.
+                If iNumberOfBytesToRead = 0 Then
+                    ReDim Preserve tReadBuffer(tReadBuffer.Length * 2 - 1)
+                    iNumberOfBytesToRead = tReadBuffer.Length - iNumberOfBytesRead
+                End If
                 
             Loop
             
@@ -687,6 +693,8 @@ errHandler:
             FileOpen(1, strFilename, OpenMode.Input)
             
             For intX = 1 To intLine
+                ' Past the last line the result is empty, and the file is still closed below.
+                If EOF(1) Then strReturn = "" : Exit For
                 strReturn = LineInput(1)
             Next intX
             

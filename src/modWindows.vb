@@ -111,18 +111,20 @@ Module modWindows
     End Function
 
     Public Function windows_getCurrentUsername() As String
-        Dim strKey As String = Space(30)
-        ' intSize passes the buffer length in and gets the written length back.
-        Dim intSize As Integer = 30
+        ' A user name has up to 256 characters and its terminating null.
+        Dim strKey As String = Space(257)
+        ' intSize passes the buffer length in and gets the written length back, null included.
+        Dim intSize As Integer = 257
         GetUserName(strKey, intSize)
-        Return strKey
+        Return Left(strKey, intSize - 1)
     End Function
     
     Public Function windows_getCurrentPCName() As String
         Dim strKey As String = Space(30)
         Dim intSize As Integer = 30
+        ' The written length comes back without the terminating null.
         GetComputerName(strKey, intSize)
-        Return strKey
+        Return Left(strKey, intSize)
     End Function
     
     Public Sub windows_OpenWebsite(ByRef FormName As System.Windows.Forms.Form, ByRef strURLAddress As String, ByRef WindowState As internet_LoadStyle)
@@ -131,6 +133,6 @@ Module modWindows
 
     Public Sub windows_OpenEmail(ByRef FormName As System.Windows.Forms.Form, ByRef strEmailAddress As String, ByRef strEmailSubject As String, ByRef WindowState As internet_LoadStyle)
         ' Builds a mailto: URI and hands it to the default mail handler.
-        Call ShellExecute(FormName.Handle.ToInt32, "Open", "mailto:" & strEmailAddress & "?SUBJECT=" & strEmailSubject, "", "", WindowState)
+        Call ShellExecute(FormName.Handle.ToInt32, "Open", "mailto:" & strEmailAddress & "?SUBJECT=" & Uri.EscapeDataString(strEmailSubject), "", "", WindowState)
     End Sub
 End Module

@@ -190,7 +190,9 @@ Public Class MainCommandTests
         Dim strUpdate As String = Path.Combine(strStartup, "Updates", "PinNotes-9.9.0.txt")
         Directory.CreateDirectory(Path.GetDirectoryName(strUpdate))
         File.Delete(strUpdate)
-        File.WriteAllText(Path.Combine(strServed, "PinNotes-9.9.0.txt"), "update 9.9.0")
+        ' Larger than the download's first buffer of 100,001 bytes.
+        Dim strContent As String = "update 9.9.0" & New String("."c, 200000)
+        File.WriteAllText(Path.Combine(strServed, "PinNotes-9.9.0.txt"), strContent)
         File.WriteAllText(Path.Combine(strServed, "version.ini"), "[Update]" & vbLf & "Version=9.9.0" & vbLf & "Filename=PinNotes-9.9.0.txt" & vbLf)
         Dim oServer As Process = StartServer(strServed)
         Dim strStatus As New List(Of String)
@@ -214,7 +216,7 @@ Public Class MainCommandTests
             If Not oServer.HasExited Then oServer.Kill()
         End Try
         Assert.That(strStatus(0), Does.StartWith("Version 9.9.0 is available. It was saved as ").And.EndWith("PinNotes-9.9.0.txt"))
-        Assert.That(File.ReadAllText(strUpdate), [Is].EqualTo("update 9.9.0"))
+        Assert.That(File.ReadAllText(strUpdate), [Is].EqualTo(strContent))
         Assert.That(strStatus(1), [Is].EqualTo("This version is current."))
         Assert.That(strStatus(2), [Is].EqualTo("The check for updates failed."))
         Assert.That(strSeen, Does.StartWith("Download File Error"))

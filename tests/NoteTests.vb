@@ -127,6 +127,15 @@ Public Class NoteTests
             .mnuShowEditPanel.PerformClick()
             Assert.That(.pBottom.Visible, [Is].False)
         End With
+
+        ' Typing after the panel is shown still marks the note changed.
+        With NewNote()
+            .mnuShowEditPanel.PerformClick()
+            .rtxtText.SelectedText = "typed"
+            Answer("No")
+            .mnuClose.PerformClick()
+            Assert.That(strSeen, Does.StartWith("Close Confirmation"))
+        End With
     End Sub
 
     <Test>
