@@ -516,6 +516,9 @@ Partial Public Class FrmNote
             mnuItalic.Checked = cbItalic.Checked
             mnuUnderline.Checked = cbUnderline.Checked
             mnuStrikeout.Checked = SelStrikeout(rtxtText)
+            mnuAlignLeft.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Left)
+            mnuAlignCenter.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Center)
+            mnuAlignRight.Checked = (rtxtText.SelectionAlignment = HorizontalAlignment.Right)
 
             If bFontFocused = False AndAlso cbFont.Text <> SelFont(rtxtText) Then cbFont.Text = SelFont(rtxtText)
             If bSizeFocused = False AndAlso cbSize.Text <> CStr(SelSize(rtxtText)) Then cbSize.Text = CStr(SelSize(rtxtText))

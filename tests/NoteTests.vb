@@ -77,6 +77,8 @@ Public Class NoteTests
             For Each oAlign In {(.mnuAlignCenter, HorizontalAlignment.Center), (.mnuAlignRight, HorizontalAlignment.Right), (.mnuAlignLeft, HorizontalAlignment.Left)}
                 oAlign.Item1.PerformClick()
                 Assert.That(.rtxtText.SelectionAlignment, [Is].EqualTo(oAlign.Item2))
+                Pump(300)
+                Assert.That(oAlign.Item1.Checked, [Is].True, oAlign.Item1.Text)
             Next
 
             For Each oCase In {(.mnuTitleCase, "Hello World"), (.mnuToggleCase, "hELLO wORLD"), (.mnuUppercase, "HELLO WORLD"), (.mnuLowercase, "hello world")}
