@@ -43,10 +43,10 @@ Public Class FrmMain
         DoNothing
     End Enum
     ''' <summary>
-    ''' This form only writes strOperation and strName and never carries the operation out itself.
+    ''' This form only writes oOperation and strName and never carries the operation out itself.
     ''' Per-note commands set strName to the selected note's name from column 0.
     ''' </summary>
-    Public strOperation As eOp
+    Public oOperation As eOp
     Public strName As String
 
     ''' <summary>
@@ -370,13 +370,13 @@ Public Class FrmMain
     End Sub
 
     Private Sub mnuSelectedClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectedClose.Click, bClose.Click
-        strOperation = eOp.CloseWindow
+        oOperation = eOp.CloseWindow
         ' Needs a selected item, because SelectedIndices(0) throws otherwise. tmrChecker_Tick
         ' disables these commands when nothing is selected.
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
     Private Sub mnuSelectedFocus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectedFocus.Click, bFocus.Click
-        strOperation = eOp.FocusWindow
+        oOperation = eOp.FocusWindow
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
 
@@ -398,7 +398,7 @@ Public Class FrmMain
                 Me.mnuShown.Checked = False
                 Me.mnuHidden.Checked = False
                 ' With no notes open, any pending operation is cleared.
-                strOperation = eOp.DoNothing
+                oOperation = eOp.DoNothing
                 Me.lblStatus.Text = "Status:  Notes currently open:  None"
             Else
                 Me.mnuAllNotes.Enabled = True
@@ -471,15 +471,11 @@ Public Class FrmMain
 
     Private Sub mnuCloseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAll.Click
         Dim strMsg As String
-        Dim intReturn As Int32
 
         strMsg = "This operation will force close all of the windows currently open.  No confirmation messages will be shown if you press yes and some of the notes have not been saved." + vbNewLine + vbNewLine
         strMsg = strMsg + "Are you sure you want to close the notes?" + vbNewLine
 
-        intReturn = CType(MessageBox.Show(strMsg, "Close All Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question), Int32)
-
-        ' 6 is the numeric value of DialogResult.Yes.
-        If intReturn = 6 Then strOperation = eOp.CloseAllWindows
+        If MessageBox.Show(strMsg, "Close All Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then oOperation = eOp.CloseAllWindows
     End Sub
 
     Private Sub FrmMain_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
@@ -654,7 +650,6 @@ Public Class FrmMain
 
     Private Sub mnuOpenDoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenDoc.Click
         Dim wndNew As New FrmNote    ' Window to be opened with the document loaded into it.
-        Dim NbrFiles As Integer
         Dim strMessage As String
         Dim strFilename As String
 
@@ -675,10 +670,8 @@ Public Class FrmMain
                 .FilterIndex = 1
                 .Multiselect = False
 
-                ' DialogResult is compared as its Integer value. Cancel or an empty name leaves
-                ' without showing the note.
-                NbrFiles = CInt(.ShowDialog)
-                If NbrFiles = DialogResult.Cancel Then Exit Sub
+                ' Cancel or an empty name leaves without showing the note.
+                If .ShowDialog = DialogResult.Cancel Then Exit Sub
 
                 If .FileName <> "" Then
                     strFilename = .FileName
@@ -850,11 +843,11 @@ Public Class FrmMain
     End Sub
 
     Private Sub mnuShown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShown.Click
-        strOperation = eOp.ShowWindow
+        oOperation = eOp.ShowWindow
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
     Private Sub mnuHidden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHidden.Click
-        strOperation = eOp.HideWindow
+        oOperation = eOp.HideWindow
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
 
@@ -1045,7 +1038,6 @@ Public Class FrmMain
     End Sub
     Private Sub mnuOpenAsCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenAsCopy.Click
         Dim wndNew As New FrmNote    ' Window to be opened with the document loaded into it.
-        Dim NbrFiles As Integer
         Dim strMessage As String
         Dim strFilename As String
 
@@ -1066,8 +1058,7 @@ Public Class FrmMain
                 .FilterIndex = 1
                 .Multiselect = False
 
-                NbrFiles = CInt(.ShowDialog)
-                If NbrFiles = DialogResult.Cancel Then Exit Sub
+                If .ShowDialog = DialogResult.Cancel Then Exit Sub
 
                 If .FileName <> "" Then
                     strFilename = .FileName
@@ -1196,24 +1187,24 @@ Public Class FrmMain
     End Sub
 
     Private Sub mnuShowAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowAll.Click
-        ' The operation is held in strOperation for about one second and then reset to DoNothing.
+        ' The operation is held in oOperation for about one second and then reset to DoNothing.
         ' Anything reading it must do so within that time.
-        strOperation = eOp.ShowAll
+        oOperation = eOp.ShowAll
         Pause(1)
-        strOperation = eOp.DoNothing
+        oOperation = eOp.DoNothing
     End Sub
     Private Sub mnuHideAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHideAll.Click
-        strOperation = eOp.HideAll
+        oOperation = eOp.HideAll
         Pause(1)
-        strOperation = eOp.DoNothing
+        oOperation = eOp.DoNothing
     End Sub
 
     Private Sub mnuMinimizeWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMinimizeWindow.Click
-        strOperation = eOp.MinimizeWindow
+        oOperation = eOp.MinimizeWindow
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
     Private Sub mnuRestoreWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRestoreWindow.Click
-        strOperation = eOp.RestoreWindow
+        oOperation = eOp.RestoreWindow
         strName = Me.lstvNotes.Items.Item(Me.lstvNotes.SelectedIndices.Item(0)).Text
     End Sub
 
@@ -1223,9 +1214,9 @@ Public Class FrmMain
     End Sub
 
     Private Sub mnuSaveAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAll.Click
-        strOperation = eOp.SaveAll
+        oOperation = eOp.SaveAll
         Pause(1)
-        strOperation = eOp.DoNothing
+        oOperation = eOp.DoNothing
     End Sub
 
     Private Sub pbSysMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbSysMenu.MouseDown

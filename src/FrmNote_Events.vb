@@ -435,7 +435,7 @@ Partial Public Class FrmNote
 #End Region
 
     ''' <summary>
-    ''' Runs on every tick and polls both the INI file and wndMain's shared strName/strOperation
+    ''' Runs on every tick and polls both the INI file and wndMain's shared strName/oOperation
     ''' fields. This is the only way the main window's commands reach a note, so pausing tmrChecker
     ''' also stops this note from reacting to them.
     ''' </summary>
@@ -470,42 +470,42 @@ Partial Public Class FrmNote
         End If
 
         ' Targeted commands act only on the note whose strNewID matches wndMain.strName, and
-        ' locked notes ignore them. Each branch resets strOperation so no other note acts on the
+        ' locked notes ignore them. Each branch resets oOperation so no other note acts on the
         ' same command, and all but CloseWindow also clear strName.
         If wndMain.strName = strNewID And bLocked = False Then
-            If wndMain.strOperation = FrmMain.eOp.CloseWindow Then
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+            If wndMain.oOperation = FrmMain.eOp.CloseWindow Then
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 Me.Close()
-            ElseIf wndMain.strOperation = FrmMain.eOp.FocusWindow Then
+            ElseIf wndMain.oOperation = FrmMain.eOp.FocusWindow Then
                 ' The checker is paused around each command so a further tick cannot start another
                 ' one while this one is still running.
                 tmrChecker.Enabled = False
                 Me.Focus()
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 wndMain.strName = ""
                 tmrChecker.Enabled = True
-            ElseIf wndMain.strOperation = FrmMain.eOp.MinimizeWindow Then
+            ElseIf wndMain.oOperation = FrmMain.eOp.MinimizeWindow Then
                 tmrChecker.Enabled = False
                 If Me.WindowState <> FormWindowState.Minimized Then Me.WindowState = FormWindowState.Minimized
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 wndMain.strName = ""
                 tmrChecker.Enabled = True
-            ElseIf wndMain.strOperation = FrmMain.eOp.RestoreWindow Then
+            ElseIf wndMain.oOperation = FrmMain.eOp.RestoreWindow Then
                 tmrChecker.Enabled = False
                 If Me.WindowState <> FormWindowState.Normal Then Me.WindowState = FormWindowState.Normal
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 wndMain.strName = ""
                 tmrChecker.Enabled = True
-            ElseIf wndMain.strOperation = FrmMain.eOp.HideWindow Then
+            ElseIf wndMain.oOperation = FrmMain.eOp.HideWindow Then
                 tmrChecker.Enabled = False
                 mnuHide_Click(tmrChecker, New EventArgs())
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 wndMain.strName = ""
                 tmrChecker.Enabled = True
-            ElseIf wndMain.strOperation = FrmMain.eOp.ShowWindow Then
+            ElseIf wndMain.oOperation = FrmMain.eOp.ShowWindow Then
                 tmrChecker.Enabled = False
                 wndShowWindow()
-                wndMain.strOperation = FrmMain.eOp.DoNothing
+                wndMain.oOperation = FrmMain.eOp.DoNothing
                 wndMain.strName = ""
                 tmrChecker.Enabled = True
             End If
@@ -513,7 +513,7 @@ Partial Public Class FrmNote
 
         ' The broadcast commands below are not reset here, so every unlocked note acts on them. A
         ' note without an opened filename is left out of SaveAll.
-        If wndMain.strOperation = FrmMain.eOp.SaveAll Then
+        If wndMain.oOperation = FrmMain.eOp.SaveAll Then
             If bLocked = False Then
                 If strOpenedFilename <> "" Then
                     mnuSave_Click(Nothing, New System.EventArgs())
@@ -521,15 +521,15 @@ Partial Public Class FrmNote
             End If
         End If
 
-        If wndMain.strOperation = FrmMain.eOp.ShowAll Then
+        If wndMain.oOperation = FrmMain.eOp.ShowAll Then
             If bLocked = False Then wndShowWindow()
         End If
 
-        If wndMain.strOperation = FrmMain.eOp.HideAll Then
+        If wndMain.oOperation = FrmMain.eOp.HideAll Then
             If bLocked = False Then mnuHide_Click(tmrChecker, New EventArgs())
         End If
 
-        If wndMain.strOperation = FrmMain.eOp.CloseAllWindows Then
+        If wndMain.oOperation = FrmMain.eOp.CloseAllWindows Then
             If bLocked = False Then
                 ' Setting bCloseWindowComplete first makes FrmNote_Closing skip the
                 ' unsaved-changes prompt.

@@ -819,7 +819,7 @@ Partial Public Class FrmNote
 
     ' Delete note
     Private Sub mnuDeleteNote_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuDeleteNote.Click
-        Dim wndResult As DialogResult
+        Dim oResult As DialogResult
         Dim intListCount As Integer
         Dim strMsg As String
         Dim strNoteFullPath As String
@@ -835,11 +835,11 @@ Partial Public Class FrmNote
             & vbCrLf & vbCrLf
         strMsg &= "Are you sure you want to delete the note?" _
             & vbCrLf
-        wndResult = MessageBox.Show(strMsg, "Delete Note Confirmation", _
+        oResult = MessageBox.Show(strMsg, "Delete Note Confirmation", _
             MessageBoxButtons.YesNo, MessageBoxIcon.Question)
 
         ' Delete only if yes is pressed
-        If wndResult = DialogResult.Yes Then
+        If oResult = DialogResult.Yes Then
             ' Set the settings file to delete
             strSettingsFullPath = wndSettingsPath(strOpenedFilename)
             ' Delete note file

@@ -63,7 +63,7 @@ Public Class FrmOptions
         Me.Close()
     End Sub
 
-    Private Sub FrmPreferences_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FrmOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Centres the close image in the title bar. With a title height of 32 and an image height
         ' of 10, this gives 16 - 5 = 11.
         picClose.Top = 0 + (pTitle.Height / 2) - (picClose.Height / 2)

@@ -30,7 +30,7 @@ Module modFiles
     Private Declare Function DeleteFile Lib "kernel32.dll" Alias "DeleteFileA" (ByVal lpFileName As String) As Integer
     
     ' Used with INI file setting/saving/updating, settings only
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationname As String, ByVal lpKeyName As String, ByVal lsString As String, ByVal lplFilename As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationname As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
     
     Public Declare Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringA" (ByVal lpApplicationname As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     
@@ -204,14 +204,7 @@ Public Const FOF_SILENT As Short = &H4S
         ' Notes : None.
         ' Date  : 5/24/2007
         
-        Dim strTemp As String
-        Dim lngFormHandle As Integer
-        
-        lngFormHandle = FormName.Handle.ToInt32()
-        
-        strTemp = ""
-        
-        SHEmptyRecycleBin(lngFormHandle, strTemp, 2)
+        SHEmptyRecycleBin(FormName.Handle.ToInt32(), "", 2)
         
     End Sub
     
@@ -580,14 +573,14 @@ errHandler:
         ' Notes : None.
         ' Date  : 5/2005
         
-        Dim intFiletype As Integer
+        Dim intAttributes As Integer
         
-        intFiletype = GetAttributes(strFilename)
+        intAttributes = GetAttributes(strFilename)
         
         If bturnOff Then
-            SetAttributes(strFilename, intFiletype And Not (Attrib))
+            SetAttributes(strFilename, intAttributes And Not (Attrib))
         Else
-            SetAttributes(strFilename, intFiletype Or Attrib)
+            SetAttributes(strFilename, intAttributes Or Attrib)
         End If
         
     End Sub
@@ -731,13 +724,13 @@ errHandler:
     End Function
     
     ' Notes : Used with INI file setting/saving/updating, settings only
-    Public Sub INI_SaveSetting(ByRef strFilename As String, ByRef strSection As String, ByRef strSetting As String, ByRef vValue As String)
+    Public Sub INI_SaveSetting(ByRef strFilename As String, ByRef strSection As String, ByRef strSetting As String, ByRef strValue As String)
         ' Descr : Saves the setting to INI file.
         ' Name  : INI_SaveSetting()
         ' Notes : None.
         ' Date  : 5/2005
         
-        WritePrivateProfileString((strSection), (strSetting), (vValue), strFilename)
+        WritePrivateProfileString((strSection), (strSetting), (strValue), strFilename)
         
     End Sub
     

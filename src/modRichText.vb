@@ -10,14 +10,14 @@ Module modRichText
     ''' </summary>
     Private Sub SelStyle(ByVal RTBName As RichTextBox, ByVal _style As FontStyle, ByVal value As Boolean)     'Enter a RichTextBox name, Fontstyle - Ex: FontStyle.Bold, Boolean True (ON) or False (OFF)
         Dim intStart As Integer    'Whole Start position for Loop
-        Dim intLenght As Integer       'Whole Lenght for Loop
+        Dim intLength As Integer       'Whole Length for Loop
         Dim Work As Integer         'Word Lenght for Loop
         Dim fs As FontStyle        ' current
 
         intStart = RTBName.SelectionStart                       'Long Selection Start
-        intLenght = RTBName.SelectionLength                     'Long Selection Length
+        intLength = RTBName.SelectionLength                     'Long Selection Length
 
-        For Work = 0 To intLenght - 1                           ' for selection 
+        For Work = 0 To intLength - 1                           ' for selection 
             RTBName.Select(intStart + Work, 1)                  'RichTextBox1 will start to work in selection length of 1 and at start from intStart+work position .
             ' Example: on a bold italic character, turning Underline on gives Underline Or Italic
             ' Or Bold. Turning Bold off gives Italic only.
@@ -31,7 +31,7 @@ Module modRichText
 
         Next
         ' Restores the user's selection, which the loop replaced with one-character selections.
-        RTBName.Select(intStart, intLenght) 'after reset for RichTextBox1 selection. Start selection to selection length
+        RTBName.Select(intStart, intLength) 'after reset for RichTextBox1 selection. Start selection to selection length
 
     End Sub
 
@@ -126,21 +126,21 @@ Module modRichText
             ' Also goes character by character, so each character keeps its own family and size
             ' while losing all styles.
             Dim intStart As Integer
-            Dim intLenght As Integer
+            Dim intLength As Integer
             Dim Work As Integer
             'EX: TextBox1.SelectionRegular = False 'This will remove all style from selected Text and means TextBox1.Selection.Font = New Font(TextBox1.SelectionFont.FontFamily, TextBox1.SelectionFont.Size, FontStyle.Regular)
 
             intStart = RTBName.SelectionStart 'Move selection start to variable.
-            intLenght = RTBName.SelectionLength 'Move selection Length to variable'
+            intLength = RTBName.SelectionLength 'Move selection Length to variable'
 
-            For Work = 0 To intLenght - 1 '
+            For Work = 0 To intLength - 1 '
                 'Work = begin from 0 to lenght of selected text minus 1
                 RTBName.Select(intStart + Work, 1)
                 RTBName.SelectionFont = New Font(RTBName.SelectionFont.FontFamily, RTBName.SelectionFont.Size, FontStyle.Regular) ' set Regular - no style for this character.
 
             Next
 
-            RTBName.Select(intStart, intLenght) 'after reset for RichTextBox1 selection. Start selection to selection length
+            RTBName.Select(intStart, intLength) 'after reset for RichTextBox1 selection. Start selection to selection length
         End Set
     End Property
 End Module

@@ -226,7 +226,7 @@ Module modString
     ''' ending in CR LF leaves a last empty piece, which is not counted.
     ''' </summary>
     Function string_Paragraphs(ByVal strText As String) As Long
-        Dim lngParagraphs As Integer
+        Dim intParagraphs As Integer
         Dim strLines() As String
         Dim intCount As Integer
 
@@ -247,7 +247,7 @@ Module modString
         strLines = Split(strText, vbNewLine)
 
         'Start count with 1 because there will be a paragraph with existing lines of text
-        lngParagraphs = 1
+        intParagraphs = 1
 
         'Look through each line
         For intCount = LBound(strLines) To UBound(strLines)
@@ -256,14 +256,14 @@ Module modString
             If strLines(intCount) = "" And intCount < UBound(strLines) Then
 
                 'An Empty Line Found
-                lngParagraphs = lngParagraphs + 1
+                intParagraphs = intParagraphs + 1
 
             End If
 
         Next intCount
 
         'Return Number of Paragraphs Counted
-        Return lngParagraphs
+        Return intParagraphs
     End Function
 
     ''' <summary>
