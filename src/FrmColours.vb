@@ -71,8 +71,8 @@ Public Class FrmColours
 
     Private Sub pTitle_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pTitle.MouseMove, lblTitle.MouseMove
         If bIsMoving Then
-            Me.Left = CInt(Me.Left + (e.X - intX))
-            Me.Top = CInt(Me.Top + (e.Y - intY))
+            Me.Left = Me.Left + (e.X - intX)
+            Me.Top = Me.Top + (e.Y - intY)
         End If
     End Sub
 

@@ -138,14 +138,8 @@ Partial Public Class FrmFindReplace
     End Sub
 
     Private Sub bFindNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles bFindNext.Click
-        Dim Start As Integer
-        Dim bFound As Boolean
-
-        'set start point for detecting the next one (InStr counts from 1)
-        Start = oWindow.rtxtText.SelectionStart + oWindow.rtxtText.SelectionLength + 1
-
-        ' call Find function to locate text
-        bFound = wndFind(cbFind.Text, Start)
+        ' call Find function to locate text, starting past the selection (InStr counts from 1)
+        wndFind(cbFind.Text, oWindow.rtxtText.SelectionStart + oWindow.rtxtText.SelectionLength + 1)
 
         wndRememberItems()
 

@@ -620,12 +620,9 @@ Public Class FrmMain
     End Sub
 
     Private Sub mnuClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClear.Click
-        Dim strFile As String
-
         Me.lstvRemember.Items.Clear()
 
-        strFile = Application.StartupPath & "\remembered.lst"
-        File_Delete(strFile)
+        File_Delete(Application.StartupPath & "\remembered.lst")
     End Sub
 
     Private Sub bLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bLoad.Click, mnuLoadAll.Click

@@ -190,13 +190,13 @@ Partial Public Class FrmNote
             RecentFilenames_Save(strFilename)
 
             'Start flashing if required
-            If CBool(bEnableFlashing) = True Then
+            If bEnableFlashing = True Then
                 Me.mnuEnableFlashing.Checked = True
                 Me.tmrFlashing.Enabled = True
             End If
 
             'Start Showing time
-            If CBool(bShowTime) = True Then
+            If bShowTime = True Then
                 Me.mnuEnableShowTime.Checked = True
                 Me.tmrShowTime.Enabled = True
             End If
@@ -269,8 +269,8 @@ Partial Public Class FrmNote
         Me.oTitleColour = Me.pTitle.BackColor
         Me.oCenterColour = Me.pCentre.BackColor
         ' The same values as the custom flash defaults used when opening a note.
-        Me.oFlashTitleColour = System.Drawing.Color.FromArgb(CInt("-3318692"))
-        Me.oFlashCenterColour = System.Drawing.Color.FromArgb(CInt("-40121"))
+        Me.oFlashTitleColour = System.Drawing.Color.FromArgb(-3318692)
+        Me.oFlashCenterColour = System.Drawing.Color.FromArgb(-40121)
 
         ' Clears the undo history so the clearing and formatting above cannot be undone.
         Me.rtxtText.ClearUndo()

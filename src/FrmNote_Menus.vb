@@ -606,7 +606,6 @@ Partial Public Class FrmNote
 
     ' Insert Picture
     Private Sub mnuPicture_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuPicture.Click
-        Dim intResult As Integer
         Dim strSelectedFilename As String
         Dim strMsg As String
         Dim err As Exception
@@ -621,11 +620,8 @@ Partial Public Class FrmNote
                 .Filter = "BMP Files|*.bmp|PNG Files|*.png|JPG Files|*.jpg|All Files|*.*"
                 .FilterIndex = 1
                 .Multiselect = False
-                ' The DialogResult is read as an Integer. 2 is DialogResult.Cancel, so a cancelled
-                ' dialog inserts nothing.
-                intResult = CType(.ShowDialog, Integer)
-                If intResult = 2 Then
-                    'Error
+                ' A cancelled dialog inserts nothing.
+                If .ShowDialog = DialogResult.Cancel Then
                 Else
                     ' Check if a file was selected
                     If .FileName <> "" Then
@@ -653,7 +649,6 @@ Partial Public Class FrmNote
 #Region "Load / Save"
 
     Private Sub mnuSaveAsCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSaveAsCopy.Click
-        Dim intResult As Integer
         Dim strSelectedFilename As String
         Dim strMsg As String
         Dim err As Exception
@@ -670,10 +665,8 @@ Partial Public Class FrmNote
                 .FilterIndex = 1
                 .AddExtension = True
                 .OverwritePrompt = True
-                intResult = CType(.ShowDialog, Integer)
-                ' 2 is DialogResult.Cancel, so nothing is saved when the user cancels.
-                If intResult = 2 Then
-                    'Error
+                ' Nothing is saved when the user cancels.
+                If .ShowDialog = DialogResult.Cancel Then
                 Else
                     ' Check if a file was selected
                     If .FileName <> "" Then

@@ -364,12 +364,10 @@ Public Class FrmOptions
     End Sub
 
     Private Sub llSelectTitleColour_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llSelectTitleColour.LinkClicked
-        Dim i As DialogResult
         With cDialog
             .Color = picTitleColour.BackColor
-            i = .ShowDialog
             ' Cancelling leaves the swatch and the changed state as they were.
-            If i = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If .ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             picTitleColour.BackColor = .Color
             AcceptButton = bApply
             bApply.Enabled = True
@@ -377,11 +375,9 @@ Public Class FrmOptions
     End Sub
 
     Private Sub llSelectBodyColour_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llSelectBodyColour.LinkClicked
-        Dim i As DialogResult
         With cDialog
             .Color = picBodyColour.BackColor
-            i = .ShowDialog
-            If i = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+            If .ShowDialog = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
             picBodyColour.BackColor = .Color
             AcceptButton = bApply
             bApply.Enabled = True
@@ -392,8 +388,8 @@ Public Class FrmOptions
     ''' Only the swatches change here. Nothing reaches the INI file until Apply or OK.
     ''' </summary>
     Private Sub bDefaults_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bDefaults.Click
-        picTitleColour.BackColor = System.Drawing.Color.FromArgb(CType("-2180985", Integer))
-        picBodyColour.BackColor = System.Drawing.Color.FromArgb(CType("-663885", Integer))
+        picTitleColour.BackColor = System.Drawing.Color.FromArgb(-2180985)
+        picBodyColour.BackColor = System.Drawing.Color.FromArgb(-663885)
         AcceptButton = bApply
         bApply.Enabled = True
     End Sub

@@ -217,11 +217,7 @@ Public Const FOF_SILENT As Short = &H4S
         ' Notes : None.
         ' Date  : 5/19/2005
         
-        Dim strSize As String
-        
-        strSize = FileLen(strFilename)
-        
-        File_Size = strSize
+        File_Size = FileLen(strFilename)
         
     End Function
     
@@ -709,13 +705,10 @@ errHandler:
         ' Date  : 5/2005
         
         Dim strTemp As String
-        Dim intTemp As Integer
         
         strTemp = Space(500)
         
-        intTemp = GetPrivateProfileString(strSection, strSetting, strDefault, strTemp, Len(strTemp), strFilename)
-        
-        If intTemp Then
+        If GetPrivateProfileString(strSection, strSetting, strDefault, strTemp, Len(strTemp), strFilename) Then
             INI_GetSetting = Trim(strTemp)
         Else
             INI_GetSetting = ""
@@ -730,7 +723,7 @@ errHandler:
         ' Notes : None.
         ' Date  : 5/2005
         
-        WritePrivateProfileString((strSection), (strSetting), (strValue), strFilename)
+        WritePrivateProfileString(strSection, strSetting, strValue, strFilename)
         
     End Sub
     

@@ -95,7 +95,7 @@ Module modWindows
 
     Public Sub windows_About(ByVal Form_hwnd As Integer, ByVal strInfo As String)
 
-        ShellAbout(Form_hwnd, "Windows", strInfo, CInt(1))
+        ShellAbout(Form_hwnd, "Windows", strInfo, 1)
 
     End Sub
     
@@ -103,7 +103,7 @@ Module modWindows
         '                        Check to see if the user is connected to a network.
         '                        returns TRUE if connected.
 
-        If InternetGetConnectedState(CInt(0), 0) Then
+        If InternetGetConnectedState(0, 0) Then
             Return True
         Else
             Return False
