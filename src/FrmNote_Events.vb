@@ -115,9 +115,7 @@ Partial Public Class FrmNote
                 strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
                 strMessage &= ("Are you sure you want to close?" & Constants.vbCrLf)
 
-                Dim Result As Integer = MessageBox.Show(strMessage, "Close Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-
-                If Result = DialogResult.No Then
+                If MessageBox.Show(strMessage, "Close Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     e.Cancel = True
                     tmrChecker.Enabled = True
                 Else
@@ -268,9 +266,7 @@ Partial Public Class FrmNote
             strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
             strMessage &= ("Are you sure you want to open a different note?" & Constants.vbCrLf)
 
-            Dim Result As Integer = MessageBox.Show(strMessage, "Open Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-
-            If Result = DialogResult.No Then Exit Sub
+            If MessageBox.Show(strMessage, "Open Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
         End If
 
         Try
@@ -282,10 +278,9 @@ Partial Public Class FrmNote
                 .FilterIndex = (1)
                 .Multiselect = (False)
 
-                Dim Result As Integer = .ShowDialog()
                 Dim strFilePath As String
 
-                If Result = DialogResult.Cancel Then Exit Sub
+                If .ShowDialog() = DialogResult.Cancel Then Exit Sub
 
                 If .FileName <> "" Then
                     strFilePath = .FileName
@@ -315,9 +310,7 @@ Partial Public Class FrmNote
             strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
             strMessage &= ("Are you sure you want to create a new note?" & Constants.vbCrLf)
 
-            Dim Result As Integer = MessageBox.Show(strMessage, "Create New Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-
-            If Result = DialogResult.Yes Then wndNewDocument(False, False)
+            If MessageBox.Show(strMessage, "Create New Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then wndNewDocument(False, False)
         Else
             wndNewDocument(False, False)
         End If
@@ -354,10 +347,9 @@ Partial Public Class FrmNote
                 .AddExtension = True
                 .OverwritePrompt = True
 
-                Dim Result As Integer = .ShowDialog()
                 Dim strFilePath As String
 
-                If Result = DialogResult.Cancel Then Exit Sub
+                If .ShowDialog() = DialogResult.Cancel Then Exit Sub
 
                 If .FileName <> "" Then
                     strFilePath = .FileName
@@ -571,9 +563,7 @@ Partial Public Class FrmNote
 
     Private Sub mnuFont_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFont.Click
         With fDialog
-            Dim Result As DialogResult = .ShowDialog()
-
-            If Result = DialogResult.Cancel Then Exit Sub
+            If .ShowDialog() = DialogResult.Cancel Then Exit Sub
 
             ' Applies only to the selection, using the font and colour chosen in the dialog.
             rtxtText.SelectionFont = New Font(.Font.FontFamily, .Font.Size, .Font.Style)
@@ -584,9 +574,7 @@ Partial Public Class FrmNote
         With cDialog
             .Color = rtxtText.SelectionColor
 
-            Dim Result As DialogResult = .ShowDialog()
-
-            If Result = DialogResult.Cancel Then Exit Sub
+            If .ShowDialog() = DialogResult.Cancel Then Exit Sub
 
             rtxtText.SelectionColor = .Color
         End With
@@ -613,9 +601,7 @@ Partial Public Class FrmNote
         Try
             pDialog.Document = pdPrintDoc
 
-            Dim Result As Integer = pDialog.ShowDialog()
-
-            If Result = DialogResult.OK Then pdPrintDoc.Print()
+            If pDialog.ShowDialog() = DialogResult.OK Then pdPrintDoc.Print()
         Catch ex As Exception
             Dim strMessage As String
 

@@ -24,7 +24,6 @@ Partial Public Class FrmNote
     Private Sub mnuText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
                                 Handles mnuText.Click
 
-        Dim iDialogResult As Integer
         Dim sTextToInsert As String
         Dim sFileName As String
         Dim sErrMessage As String
@@ -38,10 +37,9 @@ Partial Public Class FrmNote
                 .Filter = "Text Document|*.txt"
                 .FilterIndex = 1
                 .Multiselect = False
-                iDialogResult = .ShowDialog
 
                 ' Cancel returns before any file is touched and shows no warning.
-                If iDialogResult = DialogResult.Cancel Then Exit Sub
+                If .ShowDialog = DialogResult.Cancel Then Exit Sub
 
                 If .FileName <> "" Then
                     sFileName = .FileName
