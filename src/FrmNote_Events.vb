@@ -79,8 +79,8 @@ Partial Public Class FrmNote
     ''' </summary>
     Private Sub picSize_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles picSize.MouseMove
         If bSizing And e.Button = Windows.Forms.MouseButtons.Left Then
-            Me.Height = (e.Y + Me.Height - picSize.Height)
-            Me.Width = (e.X + Me.Width - picSize.Width)
+            Me.Height = e.Y + Me.Height - picSize.Height
+            Me.Width = e.X + Me.Width - picSize.Width
         Else
             ' Any move over the grip without an active left-button drag ends sizing and restarts
             ' the timers, including plain hovering.
@@ -112,8 +112,8 @@ Partial Public Class FrmNote
 
                 Dim strMessage As String
 
-                strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
-                strMessage &= ("Are you sure you want to close?" & Constants.vbCrLf)
+                strMessage = "You have not saved the open document." & vbCrLf & vbCrLf
+                strMessage &= "Are you sure you want to close?" & vbCrLf
 
                 If MessageBox.Show(strMessage, "Close Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                     e.Cancel = True
@@ -144,25 +144,25 @@ Partial Public Class FrmNote
 
                 pTitle.Width = ClientSize.Width
                 pCentre.Width = ClientSize.Width
-                pCentre.Height = (ClientSize.Height - pCentre.Top)
-                pBottom.Top = (pCentre.Height - pBottom.Height)
-                pBottom.Width = (pCentre.Width - picSize.Width - 5)
-                cbFont.Width = (pBottom.Width - cbFont.Left - bColour.Width - 8)
-                bColour.Left = (cbFont.Left + cbFont.Width + 8)
-                picSize.Left = (pCentre.Width - picSize.Width)
-                picSize.Top = (pCentre.Height - picSize.Height)
-                picClose.Left = (pTitle.Width - picClose.Width - 8)
-                picMinimize.Left = (pTitle.Width - picMinimize.Width - picClose.Width - 12)
-                picLock.Left = (pTitle.Width - picLock.Width - picMinimize.Width - picClose.Width - 16)
-                txtTitle.Width = (pTitle.Width - txtTitle.Left - 45)
-                rtxtText.Width = (pCentre.Width - (rtxtText.Left * 2))
+                pCentre.Height = ClientSize.Height - pCentre.Top
+                pBottom.Top = pCentre.Height - pBottom.Height
+                pBottom.Width = pCentre.Width - picSize.Width - 5
+                cbFont.Width = pBottom.Width - cbFont.Left - bColour.Width - 8
+                bColour.Left = cbFont.Left + cbFont.Width + 8
+                picSize.Left = pCentre.Width - picSize.Width
+                picSize.Top = pCentre.Height - picSize.Height
+                picClose.Left = pTitle.Width - picClose.Width - 8
+                picMinimize.Left = pTitle.Width - picMinimize.Width - picClose.Width - 12
+                picLock.Left = pTitle.Width - picLock.Width - picMinimize.Width - picClose.Width - 16
+                txtTitle.Width = pTitle.Width - txtTitle.Left - 45
+                rtxtText.Width = pCentre.Width - (rtxtText.Left * 2)
 
                 ' The text box leaves room for the edit panel when it is shown, and otherwise
                 ' reserves 26 pixels.
                 If pBottom.Visible Then
-                    rtxtText.Height = (pCentre.Height - rtxtText.Top - pBottom.Height)
+                    rtxtText.Height = pCentre.Height - rtxtText.Top - pBottom.Height
                 Else
-                    rtxtText.Height = (pCentre.Height - rtxtText.Top - 26)
+                    rtxtText.Height = pCentre.Height - rtxtText.Top - 26
                 End If
             End If
         End If
@@ -263,20 +263,20 @@ Partial Public Class FrmNote
         If bHasChanged Then
             Dim strMessage As String
 
-            strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("Are you sure you want to open a different note?" & Constants.vbCrLf)
+            strMessage = "You have not saved the open document." & vbCrLf & vbCrLf
+            strMessage &= "Are you sure you want to open a different note?" & vbCrLf
 
             If MessageBox.Show(strMessage, "Open Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
         End If
 
         Try
             With ofDialog
-                .Title = ("Open Document...")
-                .InitialDirectory = (Environment.GetFolderPath(Environment.SpecialFolder.Personal))
+                .Title = "Open Document..."
+                .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
                 .FileName = ""
-                .Filter = ("PinNotes Document|*.sdoc|Rich Text Document|*.rtf")
-                .FilterIndex = (1)
-                .Multiselect = (False)
+                .Filter = "PinNotes Document|*.sdoc|Rich Text Document|*.rtf"
+                .FilterIndex = 1
+                .Multiselect = False
 
                 Dim strFilePath As String
 
@@ -296,8 +296,8 @@ Partial Public Class FrmNote
         Catch ex As Exception
             Dim strMessage As String
 
-            strMessage = ("An error occured while while trying to open." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("This function will not continue." & Constants.vbCrLf)
+            strMessage = "An error occured while while trying to open." & vbCrLf & vbCrLf
+            strMessage &= "This function will not continue." & vbCrLf
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Open Error")
         End Try
@@ -307,8 +307,8 @@ Partial Public Class FrmNote
         If bHasChanged Then
             Dim strMessage As String
 
-            strMessage = ("You have not saved the open document." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("Are you sure you want to create a new note?" & Constants.vbCrLf)
+            strMessage = "You have not saved the open document." & vbCrLf & vbCrLf
+            strMessage &= "Are you sure you want to create a new note?" & vbCrLf
 
             If MessageBox.Show(strMessage, "Create New Note Confirmation", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then wndNewDocument(False, False)
         Else
@@ -324,8 +324,8 @@ Partial Public Class FrmNote
         If wndMain.lstvNotes.Items.Count >= CInt(INI_GetSetting(strINI_Location, "Notes", "MaximumNotes", "50")) Then
             Dim strMessage As String
 
-            strMessage = ("You have reached the maximum number of notes that can be used." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("This function will not continue." & Constants.vbCrLf)
+            strMessage = "You have reached the maximum number of notes that can be used." & vbCrLf & vbCrLf
+            strMessage &= "This function will not continue." & vbCrLf
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Error Opening New Note")
             wndNote.Dispose()
@@ -339,11 +339,11 @@ Partial Public Class FrmNote
     Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         Try
             With sfDialog
-                .Title = ("Save Document...")
-                .InitialDirectory = (Environment.GetFolderPath(Environment.SpecialFolder.Personal))
+                .Title = "Save Document..."
+                .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
                 .FileName = ""
-                .Filter = ("PinNotes Document|*.sdoc|Rich Text Document|*.rtf")
-                .FilterIndex = (1)
+                .Filter = "PinNotes Document|*.sdoc|Rich Text Document|*.rtf"
+                .FilterIndex = 1
                 .AddExtension = True
                 .OverwritePrompt = True
 
@@ -370,8 +370,8 @@ Partial Public Class FrmNote
         Catch ex As Exception
             Dim strMessage As String
 
-            strMessage = ("An error occured while while trying to save." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("This function will not continue." & Constants.vbCrLf)
+            strMessage = "An error occured while while trying to save." & vbCrLf & vbCrLf
+            strMessage &= "This function will not continue." & vbCrLf
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Save Error")
         End Try
@@ -387,9 +387,9 @@ Partial Public Class FrmNote
                 If File_Exists(strOpenedFilename) = False Then
                     Dim strMessage As String
 
-                    strMessage = ("The document you have open no longer exists." & Constants.vbCrLf)
-                    strMessage &= (Constants.vbCrLf)
-                    strMessage &= ("Please check the filename before continuing." & Constants.vbCrLf)
+                    strMessage = "The document you have open no longer exists." & vbCrLf
+                    strMessage &= vbCrLf
+                    strMessage &= "Please check the filename before continuing." & vbCrLf
 
                     MsgBox(strMessage, MsgBoxStyle.Exclamation, "Filename Not Found") : Exit Sub
                 Else
@@ -399,8 +399,8 @@ Partial Public Class FrmNote
         Catch ex As Exception
             Dim strMessage As String
 
-            strMessage = ("An error occured while while trying to save." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("This function will not continue." & Constants.vbCrLf)
+            strMessage = "An error occured while while trying to save." & vbCrLf & vbCrLf
+            strMessage &= "This function will not continue." & vbCrLf
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Save Error")
         End Try
@@ -605,8 +605,8 @@ Partial Public Class FrmNote
         Catch ex As Exception
             Dim strMessage As String
 
-            strMessage = ("An error occured while while trying to print." & Constants.vbCrLf & Constants.vbCrLf)
-            strMessage &= ("This function will not continue." & Constants.vbCrLf)
+            strMessage = "An error occured while while trying to print." & vbCrLf & vbCrLf
+            strMessage &= "This function will not continue." & vbCrLf
 
             MsgBox(strMessage, MsgBoxStyle.Exclamation, "Print Error")
         End Try
@@ -619,18 +619,18 @@ Partial Public Class FrmNote
     Private Sub mnuMonths_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMonths.Click
         Dim strItem As String
 
-        strItem = MonthName(Month:=1, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=2, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=3, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=4, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=5, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=6, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=7, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=8, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=9, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=10, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=11, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += MonthName(Month:=12, Abbreviate:=False) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem = MonthName(Month:=1, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=2, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=3, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=4, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=5, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=6, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=7, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=8, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=9, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=10, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=11, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
+        strItem += MonthName(Month:=12, Abbreviate:=False) + ":" & vbCrLf & vbCrLf
 
         rtxtText.SelectedText = strItem
     End Sub
@@ -638,13 +638,13 @@ Partial Public Class FrmNote
         Dim strItem As String
 
         ' With Monday as the first day, weekday 1 is Monday and weekday 7 is Sunday.
-        strItem = WeekdayName(Weekday:=1, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=2, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=3, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=4, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=5, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=6, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
-        strItem += WeekdayName(Weekday:=7, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & Constants.vbCrLf & Constants.vbCrLf
+        strItem = WeekdayName(Weekday:=1, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=2, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=3, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=4, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=5, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=6, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
+        strItem += WeekdayName(Weekday:=7, Abbreviate:=False, FirstDayOfWeekValue:=FirstDayOfWeek.Monday) + ":" & vbCrLf & vbCrLf
 
         rtxtText.SelectedText = strItem
     End Sub
@@ -652,19 +652,19 @@ Partial Public Class FrmNote
         Dim strItem As String
 
         ' 24-hour time padded to two digits per field, so 9:05 is inserted as "09:05:".
-        strItem = (Format(Hour(Now), "0#") + ":" + Format(Minute(Now), "0#"))
+        strItem = Format(Hour(Now), "0#") + ":" + Format(Minute(Now), "0#")
 
-        rtxtText.SelectedText = (strItem + ":")
+        rtxtText.SelectedText = strItem + ":"
     End Sub
     Private Sub mnuDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDate.Click
         Dim strItem As String
 
         ' Builds the day number with the suffix from string_DayExtension, then the full month name
         ' and the year. A colon is added on insertion.
-        strItem = (DateAndTime.Now.Day & string_DayExtension() + _
-                   " " + MonthName(DateAndTime.Now.Month, False) + " " + DateAndTime.Now.Year.ToString)
+        strItem = Now.Day & string_DayExtension() + _
+                  " " + MonthName(Now.Month, False) + " " + Now.Year.ToString
 
-        rtxtText.SelectedText = (strItem + ":")
+        rtxtText.SelectedText = strItem + ":"
     End Sub
 
     ''' <summary>

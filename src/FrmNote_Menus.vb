@@ -298,8 +298,7 @@ Partial Public Class FrmNote
     End Sub
 
     Private Sub cbFont_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbFont.SelectedIndexChanged
-        If _
-         bFontFocused = True Then
+        If bFontFocused = True Then
             ' The font is applied only when the user picks it. A change made from code while the
             ' box is not focused is ignored.
             SelFont(rtxtText) = cbFont.Text
