@@ -663,8 +663,7 @@ errHandler:
     End Function
     
     ''' <summary>
-    ''' Returns line intLine, counting from 1; a value below 1 returns "" and reading past the end
-    ''' raises.
+    ''' Returns line intLine, counting from 1; a value below 1 or past the last line returns "".
     ''' </summary>
     Public Function Filename_getLine(ByRef strFilename As String, ByRef intLine As Short) As String
         ' Descr : Reads through filename and returns inside the line.
