@@ -527,7 +527,10 @@ Partial Public Class FrmNote
     End Sub
 
     Private Sub txtTitle_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles txtTitle.LostFocus
-        mnuEditTitle_Click(txtTitle, New EventArgs)
+        ' Enter or the menu may already have closed the title box, so only an open box is set here.
+        If mnuEditTitle.Text = "&Set Title..." Then
+            mnuEditTitle_Click(txtTitle, New EventArgs)
+        End If
     End Sub
 
     ' Hide

@@ -259,6 +259,10 @@ Public Class NoteTests
             Raise(.txtTitle, "KeyDown", New KeyEventArgs(Keys.Enter))
             Assert.That(.lblTitle.Text, [Is].EqualTo("Shopping"))
             Assert.That(.txtTitle.Visible, [Is].False)
+            .rtxtText.Focus()
+            Pump(200)
+            Assert.That(.txtTitle.Visible, [Is].False)
+            Assert.That(.lblTitle.Text, [Is].EqualTo("Shopping"))
 
             .mnuEditTitle.PerformClick()
             .txtTitle.Text = "Groceries"
