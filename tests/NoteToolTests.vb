@@ -244,7 +244,8 @@ Public Class NoteToolTests
         Dim strPdfDir As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Dim dtStart As Date = Now
         Dim wndNote As FrmNote = NewNote()
-        wndNote.rtxtText.Text = "Printed note text"
+        ' 150 numbered lines run over more than one page.
+        wndNote.rtxtText.Text = "Printed note text" & vbLf & String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "Line " & i.ToString("000") & " of the long print test"))
         Answer("OK")
         wndNote.mnuPrint.PerformClick()
         Dim strPdf As String = Nothing
@@ -255,6 +256,10 @@ Public Class NoteToolTests
         End While
         Assert.That(strSeen, Does.StartWith("Print"))
         Assert.That(strPdf, [Is].Not.Null)
+        Dim strPrinted As String = PdfText(strPdf)
+        For Each intLine As Integer In {1, 53, 54, 75, 76, 150}
+            Assert.That(strPrinted.Split({"Line " & intLine.ToString("000") & " "}, StringSplitOptions.None).Length, [Is].EqualTo(2), "Line " & intLine)
+        Next
     End Sub
 
     <Test>
